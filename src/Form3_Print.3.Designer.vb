@@ -1,0 +1,4 @@
+Partial Class Form3_Print
+    Inherits System.Windows.Forms.Form
+
+End Class
