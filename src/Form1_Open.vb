@@ -80,12 +80,12 @@ Public Class Form1_Open
 
         Sw_Path = GetSetting(REG_KEY, "SkMain", "DPath", "")
         If Sw_Path = "" Then
-            SaveSetting(REG_KEY, "SkMain", "DPath", "C:\選挙n@vi\")
-            Sw_Path = "C:\選挙n@vi\"
+            SaveSetting(REG_KEY, "SkMain", "DPath", C_DataDir)
+            Sw_Path = C_DataDir
         End If
 
-        If Microsoft.VisualBasic.Right(Sw_Path, 1) <> "\" Then
-            Sw_Path = Sw_Path & "\"
+        If Microsoft.VisualBasic.Right(Sw_Path, 1) <> C_Sep Then
+            Sw_Path = Sw_Path & C_Sep
         End If
         Sw_Jikai = GetSetting(REG_KEY, "SkMain", "NextDisp", "9")
         If Sw_Jikai = "0" Then
@@ -149,7 +149,7 @@ Public Class Form1_Open
         wk_Flag = 0
         i = Len(Temp1)
         Do While i <> 0 And wk_Flag <> 1
-            If Mid(vFile_On_Path, i, 1) <> "\" Then
+            If Mid(vFile_On_Path, i, 1) <> C_Sep Then
                 Mid(vFile_On_Path, i, 1) = " "
             Else
                 wk_Flag = 1
@@ -160,9 +160,9 @@ Public Class Form1_Open
 L_0100:
 
         vFile_On_Path = RTrim(vFile_On_Path)
-        If Microsoft.VisualBasic.Right(vFile_On_Path, 1) = "\" Then
+        If Microsoft.VisualBasic.Right(vFile_On_Path, 1) = C_Sep Then
         Else
-            vFile_On_Path = vFile_On_Path & "\"
+            vFile_On_Path = vFile_On_Path & C_Sep
         End If
         files = System.IO.Directory.GetFiles(vFile_On_Path, "*", IO.SearchOption.AllDirectories)
 
@@ -242,7 +242,7 @@ L_0100:
         NOW_FileName = DB_File_Name
         w_path1 = ""
         For i = 1 To Len(NOW_FileName)
-            If Mid(NOW_FileName, i, 1) = "\" Then
+            If Mid(NOW_FileName, i, 1) = C_Sep Then
                 w_path1 = ""
             Else
                 w_path1 = w_path1 & Mid(NOW_FileName, i, 1)
@@ -264,7 +264,7 @@ L_0100:
         End If
 
         FileName1 = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
-        FileName1 = FileName1 & "\" & "senkyo.mdb"
+        FileName1 = FileName1 & C_Sep & "senkyo.mdb"
         sqlDb(1) = New MDBDB.MDBDB(1, FileName1)
         Call sqlDb(1).open(1)
 
@@ -384,14 +384,14 @@ L_0100:
         Dim w_OrgFile As String
         '---- dbの初期化用ね
         w_OrgFile = System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
-        w_OrgFile = w_OrgFile & "\ORGDB.MDB"
+        w_OrgFile = w_OrgFile & C_Sep & "ORGDB.MDB"
         org_path1 = ""
         new_path = ""
         w_cnt1 = 0
-        If Microsoft.VisualBasic.Right(Sw_Path, 1) = "\" Then
+        If Microsoft.VisualBasic.Right(Sw_Path, 1) = C_Sep Then
             w_Path1 = Sw_Path
         Else
-            w_Path1 = Sw_Path & "\"
+            w_Path1 = Sw_Path & C_Sep
         End If
         For i = 0 To 20
             If i = 0 Then
@@ -424,7 +424,7 @@ L_0100:
             w_path = w_file1
             read_flg = 0
             While i <> 0
-                If Mid(w_path, i, 1) = "\" Then
+                If Mid(w_path, i, 1) = C_Sep Then
                     read_flg = 1    'ﾍｯﾄﾞｰと思われたら/
                     Mid(w_path, i, 1) = " "
                 ElseIf read_flg = 1 Then
@@ -445,7 +445,7 @@ L_0100:
     Private Sub Cmd_Syoki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim w_Path As String
         Dim w_sw As Integer
-        w_Path = "C:\選挙n@vi\せんきょ見本.mdb"
+        w_Path = C_DataDir & "せんきょ見本.mdb"
         If FileSystem.Dir(w_Path) = "" Then
             w_sw = 0
         Else
@@ -491,8 +491,8 @@ L_0100:
             dlgResult = FolderBrowserDialog1.ShowDialog()
 
             If dlgResult = System.Windows.Forms.DialogResult.OK Then
-                If Microsoft.VisualBasic.Right(FolderBrowserDialog1.SelectedPath, 1) <> "\" Then
-                    Sw_Path = FolderBrowserDialog1.SelectedPath & "\"
+                If Microsoft.VisualBasic.Right(FolderBrowserDialog1.SelectedPath, 1) <> C_Sep Then
+                    Sw_Path = FolderBrowserDialog1.SelectedPath & C_Sep
                 Else
                     Sw_Path = FolderBrowserDialog1.SelectedPath
                 End If

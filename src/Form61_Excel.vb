@@ -55,8 +55,8 @@ Public Class Form61_Excel
     End Sub
     Private Sub Cbo_exp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cbo_exp.SelectedIndexChanged
         '   ファイル名
-        If Microsoft.VisualBasic.Right(Sw_Path, 1) <> "\" Then
-            Sw_Path = Sw_Path & "\"
+        If Microsoft.VisualBasic.Right(Sw_Path, 1) <> C_Sep Then
+            Sw_Path = Sw_Path & C_Sep
         End If
 
         ' Sw_Excel 3 gives an .xlsx name and every other value gives .xls. Each change of

@@ -38,8 +38,8 @@ Public Class Form6_Exp
     Private Sub Cbo_exp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cbo_exp.SelectedIndexChanged
         ' The backslash is appended to the shared Senkcom.Sw_Path itself, so the change stays
         ' after this form closes.
-        If Microsoft.VisualBasic.Right(Senkcom.Sw_Path, 1) <> "\" Then
-            Senkcom.Sw_Path = Senkcom.Sw_Path & "\"
+        If Microsoft.VisualBasic.Right(Senkcom.Sw_Path, 1) <> C_Sep Then
+            Senkcom.Sw_Path = Senkcom.Sw_Path & C_Sep
         End If
         ' Choosing a data type overwrites any file name already typed with the default name for
         ' that type.

@@ -156,7 +156,7 @@ Public Class Form7_Imp
     Private Sub Cbo_imp_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cbo_imp.SelectedIndexChanged
         ' Adds the separator to the shared Sw_Path itself, so later users of Sw_Path also see the
         ' trailing backslash.
-        If Microsoft.VisualBasic.Right(Sw_Path, 1) <> "\" Then Sw_Path = Sw_Path & "\"
+        If Microsoft.VisualBasic.Right(Sw_Path, 1) <> C_Sep Then Sw_Path = Sw_Path & C_Sep
 
         Select Case Cbo_imp.SelectedIndex
 

@@ -71,7 +71,7 @@ Module Senkcom
     ''' Index 0 serves the ledger and district tables, index 1 the layout, paper and label tables.
     ''' </summary>
     Public sqlDb(3) As MDBDB.MDBDB
-    Public sqlCmd As OleDb.OleDbCommand
+    Public sqlCmd As Mono.Data.Sqlite.SqliteCommand
     Public datSet1 As DataSet
     Public datSet2 As DataSet
     Public datSet3 As DataSet
@@ -358,6 +358,9 @@ Module Senkcom
 
 
     Public Sw_Path As String
+    'このマシンのパス区切りと、ホームの標準フォルダ 選挙n@vi
+    Public ReadOnly C_Sep As String = IO.Path.DirectorySeparatorChar
+    Public ReadOnly C_DataDir As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "選挙n@vi") & C_Sep
     Public Sw_Read As Integer
     Public Sw_Init As Integer
     Public Sw_Err_Msg As String
@@ -600,8 +603,10 @@ Module Senkcom
     ByVal nWidth As Long, ByVal nHeight As Long, _
     ByVal bRepaint As Long) As Long
 
-    Public Declare Sub Sleep Lib "kernel32" ( _
+    Public Sub Sleep( _
     ByVal dwMilliseconds As Long)
+        Threading.Thread.Sleep(CInt(dwMilliseconds))
+    End Sub
 
 
     '定数
@@ -909,16 +914,16 @@ Module Senkcom
         Sw_Ritu = CInt(Val(My_Ritu))
         Sw_Path = GetSetting(REG_KEY, "SkMain", "DPath", "")
         If Sw_Path = "" Then
-            SaveSetting(REG_KEY, "SkMain", "DPath", "C:\選挙n@vi\")
-            Sw_Path = "C:\選挙n@vi\"
+            SaveSetting(REG_KEY, "SkMain", "DPath", C_DataDir)
+            Sw_Path = C_DataDir
         End If
         ' From here on, Sw_Path always ends with a backslash.
-        If Right(Sw_Path, 1) <> "\" Then
-            Sw_Path = Sw_Path & "\"
+        If Right(Sw_Path, 1) <> C_Sep Then
+            Sw_Path = Sw_Path & C_Sep
         End If
         ' Tests the fixed folder, not Sw_Path. Dir on a folder path returns its first file, so an
         ' empty folder also counts as absent and triggers the sample copy.
-        If Dir("C:\選挙n@vi\", FileAttribute.Normal) = "" Then
+        If Dir(C_DataDir, FileAttribute.Normal) = "" Then
             Sw_Folder = 1
         End If
         ' Under Option Strict Off, comparing these numbers with strings such as "0" or "9"
@@ -1166,12 +1171,12 @@ Module Senkcom
     Public Sub MkDir_rtn()
         Dim exeDir As String
         Try
-            MkDir("C:\選挙n@vi")
+            MkDir(C_DataDir)
         Catch ex As Exception
         End Try
         exeDir = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
         Try
-            FileCopy(exeDir & "\せんきょ見本.mdb", "C:\選挙n@vi\せんきょ見本.mdb")
+            FileCopy(exeDir & C_Sep & "せんきょ見本.mdb", C_DataDir & "せんきょ見本.mdb")
         Catch ex As Exception
         End Try
     End Sub
@@ -1473,15 +1478,15 @@ Module Senkcom
                 imgFile = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly().Location)
                 Select Case Sw_Opt1
                     Case 1
-                        imgFile = imgFile & "\hagaki.jpg"
+                        imgFile = imgFile & C_Sep & "hagaki.jpg"
                     Case 2
-                        imgFile = imgFile & "\futo3.jpg"
+                        imgFile = imgFile & C_Sep & "futo3.jpg"
                     Case 3
-                        imgFile = imgFile & "\futo4.jpg"
+                        imgFile = imgFile & C_Sep & "futo4.jpg"
                     Case 4
-                        imgFile = imgFile & "\ohfuku.jpg"
+                        imgFile = imgFile & C_Sep & "ohfuku.jpg"
                     Case Else
-                        imgFile = imgFile & "\hagaki.jpg"
+                        imgFile = imgFile & C_Sep & "hagaki.jpg"
                 End Select
                 My.Forms.Form3_Print.Pic1.BackgroundImage = Image.FromFile(imgFile)
                 grph = Graphics.FromImage(My.Forms.Form3_Print.Pic1.BackgroundImage)

@@ -1,4 +1,0 @@
-Partial Class Form3_Print
-    Inherits System.Windows.Forms.Form
-
-End Class
