@@ -20,14 +20,14 @@ Public Class Form93_Option
             Chk_AutoSize.Checked = True
         End If
 
-        Sw_Jikai = GetSetting(REG_KEY, "SkOpt", "NextDisp", "9")
+        Sw_Jikai = GetSetting(REG_KEY, "SkMain", "NextDisp", "9")
         ' Anything other than "0", a missing key included, is stored back as "1", so the startup
         ' screen is shown by default.
         If Sw_Jikai = "0" Then
-            SaveSetting(REG_KEY, "SkOpt", "NextDisp", "0")
+            SaveSetting(REG_KEY, "SkMain", "NextDisp", "0")
             Chk_Jikai.Checked = False
         Else
-            SaveSetting(REG_KEY, "SkOpt", "NextDisp", "1")
+            SaveSetting(REG_KEY, "SkMain", "NextDisp", "1")
             Chk_Jikai.Checked = True
             Sw_Jikai = 1
         End If
@@ -61,7 +61,7 @@ Public Class Form93_Option
         Else
             Sw_Jikai = 0
         End If
-        SaveSetting(REG_KEY, "SkOpt", "NextDisp", CStr(Sw_Jikai))
+        SaveSetting(REG_KEY, "SkMain", "NextDisp", CStr(Sw_Jikai))
 
         Sw_Tuku = TextTuku.Text
         If TextTuku.Text = "" Then
@@ -69,7 +69,6 @@ Public Class Form93_Option
             Sw_Tuku = ""
         Else
             SaveSetting(REG_KEY, "SkOpt", "Tuku", Sw_Tuku)
-            Sw_Tuku = ""
         End If
         Me.Close()
     End Sub
@@ -83,6 +82,13 @@ Public Class Form93_Option
 
     End Sub
 
+
+    '---- 初期値: 初回起動時の値に戻す（保存は更新・戻る）
+    Private Sub Cmd_Syoki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Syoki.Click
+        Chk_AutoSize.Checked = False
+        Chk_Jikai.Checked = True
+        TextTuku.Text = ""
+    End Sub
 
     Private Sub Cmd_Ref_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Ref.Click
         ' Any exception is discarded and TextTuku keeps its previous text.

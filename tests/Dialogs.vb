@@ -8,6 +8,7 @@ Imports System.Reflection
 Public Module Dialogs
     Private ReadOnly answers As New Queue(Of Func(Of Form, DialogResult))
     Private ReadOnly handled As New HashSet(Of Form)
+    Private ReadOnly shown As New HashSet(Of Form)
     Private WithEvents watch As Timer
 
     ''' <summary>The messages (MessageBox text, or a form's caption) in the order they came.</summary>
@@ -30,9 +31,22 @@ Public Module Dialogs
         watch.Start()
     End Sub
 
+    ''' <summary>The first exception thrown in an event of a form or in a queued action, if any.</summary>
+    Public Property Failure As Exception
+
+    ''' <summary>Keeps the exception and closes the modal forms, so that a failing test ends instead of waiting.</summary>
+    Public Sub Fail(ByVal ex As Exception)
+        If Failure Is Nothing Then Failure = ex
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Modal Then f.DialogResult = DialogResult.Cancel
+        Next
+    End Sub
+
     Public Sub Reset()
+        Failure = Nothing
         answers.Clear()
         handled.Clear()
+        shown.Clear()
         Seen.Clear()
         If watch IsNot Nothing Then watch.Stop()
     End Sub
@@ -52,14 +66,34 @@ Public Module Dialogs
 
     Private Sub watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles watch.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.Modal AndAlso f.Visible AndAlso Not handled.Contains(f) AndAlso answers.Count > 0 Then
+            ' A form is answered on the tick after the one that first finds it, once it has finished showing.
+            If f.Modal AndAlso f.Visible AndAlso Not shown.Add(f) AndAlso Not handled.Contains(f) AndAlso answers.Count > 0 Then
                 handled.Add(f)
+                ' Once closed, the same instance shown again is a new dialog.
+                AddHandler f.VisibleChanged, AddressOf Forget
                 Seen.Add(MessageOf(f))
-                Dim result = answers.Dequeue()(f)
-                If result <> DialogResult.None Then f.DialogResult = result
+                ' A timer does not tick again inside its own Tick: a new one answers the dialogs that this action opens.
+                watch.Stop()
+                watch = New Timer With {.Interval = 50}
+                watch.Start()
+                Try
+                    Dim result = answers.Dequeue()(f)
+                    If result <> DialogResult.None Then f.DialogResult = result
+                Catch ex As Exception
+                    Fail(ex)
+                End Try
             End If
         Next
         If answers.Count = 0 Then watch.Stop()
+    End Sub
+
+    Private Sub Forget(ByVal sender As Object, ByVal e As EventArgs)
+        Dim f = CType(sender, Form)
+        If Not f.Visible Then
+            handled.Remove(f)
+            shown.Remove(f)
+            RemoveHandler f.VisibleChanged, AddressOf Forget
+        End If
     End Sub
 
     ''' <summary>Lets queued events and timers run for the given time.</summary>

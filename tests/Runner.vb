@@ -15,6 +15,7 @@ End Class
 Public Module Runner
     <STAThread>
     Public Function Main(ByVal args As String()) As Integer
+        AddHandler Application.ThreadException, Sub(s, e) Dialogs.Fail(e.Exception)
         Dim passed As Integer = 0
         Dim failed As Integer = 0
         Dim tests = From t In GetType(Runner).Assembly.GetTypes()
@@ -28,6 +29,7 @@ Public Module Runner
             Try
                 Dim target As Object = If(test.m.IsStatic, Nothing, Activator.CreateInstance(test.m.DeclaringType))
                 test.m.Invoke(target, Nothing)
+                If Dialogs.Failure IsNot Nothing Then Throw New TargetInvocationException(Dialogs.Failure)
                 passed += 1
                 Console.WriteLine("PASS " & test.name)
             Catch ex As TargetInvocationException
