@@ -232,7 +232,7 @@ Public Class Form61_Excel
         '
         '   選挙台帳の作成
         '
-        If Not IsNothing(datSet1.Tables("選挙台帳")) Then
+        If Not IsNothing(datSet1) AndAlso Not IsNothing(datSet1.Tables("選挙台帳")) Then
             datSet1.Tables.Remove("選挙台帳")
         End If
         strSQL = "SELECT * FROM 選挙台帳 ORDER BY 番号"
