@@ -1784,7 +1784,7 @@ Module Senkcom
         Dim markCond As String
         Try
             ' The old table is removed first, so the fetch starts with no table of that name.
-            If Not IsNothing(datSet1.Tables("選挙台帳")) Then
+            If Not IsNothing(datSet1) AndAlso Not IsNothing(datSet1.Tables("選挙台帳")) Then
                 datSet1.Tables.Remove("選挙台帳")
             End If
             If ww_Word1 <> "" Then
