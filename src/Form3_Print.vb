@@ -819,4 +819,177 @@ Partial Public Class Form3_Print
 
     End Sub
 
+    ''' <summary>
+    ''' 宛名の画面を今の人 (typLine3(ww_ListNow)) で描き直します。Paint1_Rtn と同じ仕事です。
+    ''' </summary>
+    Private Sub Pic1_Refresh()
+        Call Paint1_Rtn()
+    End Sub
+
+    ''' <summary>
+    ''' 画面用 (Sw_Preview 0) に Pic1 の背景へ描き、Shape1 を選んだ項目 (ww_BodyIX) の枠に合わせます。
+    ''' Paint12_Moji は Shape1 を郵便番号の枠に置くので、そのあとで合わせます。
+    ''' </summary>
+    Private Sub Paint1_Rtn()
+        Sw_Preview = 0
+        Paint11_Ritu()
+        Paint12_Moji(Nothing, Nothing)
+        Shape1.Left = BodyTbl(NOW_POPNo, ww_BodyIX).Left
+        Shape1.Top = BodyTbl(NOW_POPNo, ww_BodyIX).Top
+        Shape1.Height = BodyTbl(NOW_POPNo, ww_BodyIX).Height
+        Shape1.Width = BodyTbl(NOW_POPNo, ww_BodyIX).Width
+    End Sub
+
+    ''' <summary>
+    ''' 画面の選択をグローバルへ: 帳票の種類 (Timer_Paint_Tick が Sw_Opt1 と NOW_POPNo を合わせる)、
+    ''' 印刷範囲、宛名の追加、余白、ラベルシール。
+    ''' </summary>
+    Private Sub Put_Reg_Rtn()
+        Call Timer_Paint_Tick(Timer_Paint, EventArgs.Empty)
+        '範囲 1=現データ 2=すべて 3=番号の範囲 4～8=マーク1～5
+        If Opt_P1.Checked = True Then
+            Sw_Hani = 1
+            Sw_P_Sta = ww_Grid_Bango
+            Sw_P_End = ww_Grid_Bango
+        ElseIf Opt_P2.Checked = True Then
+            Sw_Hani = 2
+        ElseIf Opt_P3.Checked = True Then
+            Sw_Hani = 3
+            Sw_P_Sta = Val(TextSta.Text)
+            Sw_P_End = Val(TextEnd.Text)
+        ElseIf Opt_M1.Checked = True Then
+            Sw_Hani = 4
+        ElseIf Opt_M2.Checked = True Then
+            Sw_Hani = 5
+        ElseIf Opt_M3.Checked = True Then
+            Sw_Hani = 6
+        ElseIf Opt_M4.Checked = True Then
+            Sw_Hani = 7
+        ElseIf Opt_M5.Checked = True Then
+            Sw_Hani = 8
+        End If
+        If Sw_Hani >= 4 Then
+            Sw_P_Mark = Sw_Hani - 3
+        End If
+        If CheckAte1.Checked = True Then
+            Sw_Ate1 = 1
+        Else
+            Sw_Ate1 = 0
+        End If
+        If CheckAte2.Checked = True Then
+            Sw_Ate2 = 1
+        Else
+            Sw_Ate2 = 0
+        End If
+        Sw_MrgX = Val(Txt_MrgX.Text)
+        Sw_MrgY = Val(Txt_MrgY.Text)
+        Sw_Seal = Cbo_Label.SelectedIndex + 1
+    End Sub
+
+    ''' <summary>
+    ''' 変更があったとき (Sw_P_update 1)、枠・フォント・文字間と余白を senkyo.mdb へ書き戻します。
+    ''' </summary>
+    Private Sub Mdb_Write_rtn()
+        Dim ww_Pop As Integer
+        Dim ww_Item As Integer
+
+        If Sw_P_update <> 1 Then
+            Exit Sub
+        End If
+
+        sqlDb(1).BeginTransaction(1)
+        For ww_Pop = 1 To Body_Max_Y
+            For ww_Item = 1 To Body_Max_X
+                strSQL = "UPDATE ボディファイル SET 枠左 = @Left, 枠上 = @Top, 枠幅 = @Width, 枠高 = @Height, フォント = @Font, 文字間 = @Pitch WHERE 用紙番号 = @POPNo AND 項目番号 = @ItemNo"
+                sqlCmd = sqlDb(1).sqlExecute(1, strSQL)
+                sqlCmd.Parameters.AddWithValue("@Left", BodyTbl(ww_Pop, ww_Item).Left)
+                sqlCmd.Parameters.AddWithValue("@Top", BodyTbl(ww_Pop, ww_Item).Top)
+                sqlCmd.Parameters.AddWithValue("@Width", BodyTbl(ww_Pop, ww_Item).Width)
+                sqlCmd.Parameters.AddWithValue("@Height", BodyTbl(ww_Pop, ww_Item).Height)
+                sqlCmd.Parameters.AddWithValue("@Font", CNull(BodyTbl(ww_Pop, ww_Item).Font, ""))
+                sqlCmd.Parameters.AddWithValue("@Pitch", BodyTbl(ww_Pop, ww_Item).Pitch)
+                sqlCmd.Parameters.AddWithValue("@POPNo", ww_Pop)
+                sqlCmd.Parameters.AddWithValue("@ItemNo", ww_Item)
+                sqlCmd.ExecuteNonQuery()
+            Next
+        Next
+        For ww_Pop = 1 To Paper_Max
+            strSQL = "UPDATE 用紙ファイル SET 左余白 = @MrgX, 上余白 = @MrgY WHERE 用紙番号 = @POPNo"
+            sqlCmd = sqlDb(1).sqlExecute(1, strSQL)
+            sqlCmd.Parameters.AddWithValue("@MrgX", PaperTbl(ww_Pop).MrgX)
+            sqlCmd.Parameters.AddWithValue("@MrgY", PaperTbl(ww_Pop).MrgY)
+            sqlCmd.Parameters.AddWithValue("@POPNo", PaperTbl(ww_Pop).POPNo)
+            sqlCmd.ExecuteNonQuery()
+        Next
+        sqlDb(1).CommitTransaction(1)
+        sqlDb(1).close(0)
+        Sw_P_update = 0
+    End Sub
+
+    ''' <summary>
+    ''' 帳票の種類に従います: はがき 1、長形３号封筒 2、長形４号封筒 3、往復はがき 4、名簿一覧 5、
+    ''' チェックリスト 6、地区別集計表 7、ラベルシール 8。はがき・封筒・往復はがきが変わったら
+    ''' その用紙 (NOW_POPNo) に切り替え、フォント・文字間・余白の欄を合わせて描き直します。
+    ''' </summary>
+    Private Sub Timer_Paint_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer_Paint.Tick
+        If Opt_Zu1.Checked = True Then
+            Sw_Opt1 = 2
+        ElseIf Opt_Zu2.Checked = True Then
+            Sw_Opt1 = 3
+        ElseIf Opt_Zu3.Checked = True Then
+            Sw_Opt1 = 4
+        ElseIf Opt_Zu4.Checked = True Then
+            Sw_Opt1 = 5
+        ElseIf Opt_Zu5.Checked = True Then
+            Sw_Opt1 = 6
+        ElseIf Opt_Zu6.Checked = True Then
+            Sw_Opt1 = 7
+        ElseIf Opt_Zu7.Checked = True Then
+            Sw_Opt1 = 8
+        Else
+            Sw_Opt1 = 1
+        End If
+        If Sw_Opt1 > 4 Or Sw_Opt1 = NOW_POPNo Then
+            Exit Sub
+        End If
+
+        NOW_POPNo = Sw_Opt1
+        ww_BodyIX = 1
+        Txt_Font.Text = CNull(BodyTbl(NOW_POPNo, ww_BodyIX).Font, "")
+        ww_Pitch = CNull(BodyTbl(NOW_POPNo, ww_BodyIX).Pitch, 0)
+        If ww_Pitch <= 10 Or ww_Pitch > 100 Then ww_Pitch = 10
+        Txt_Pitch.Text = ww_Pitch
+        Vsc_Pitch.Value = 100 - ww_Pitch
+        Sw_MrgX = CNull(PaperTbl(NOW_POPNo).MrgX, 0)
+        Sw_MrgY = CNull(PaperTbl(NOW_POPNo).MrgY, 0)
+        Txt_MrgX.Text = Sw_MrgX
+        Txt_MrgY.Text = Sw_MrgY
+        Vsc_MrgX.Value = 25 - Sw_MrgX
+        Vsc_MrgY.Value = 25 - Sw_MrgY
+        Pic1_Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' 一覧 (Sw_Opt1 5～8) を PrintDocument1 で印刷します。PrintDialog1 は Cmd_PRT_Click と同じ使い方です。
+    ''' </summary>
+    Private Sub Print_List_Rtn()
+        Dim result As DialogResult
+
+        ww_Word1 = ""
+        data_to_Table()
+
+        PrintDialog1.Document = PrintDocument1
+        PrintDialog1.Document.PrinterSettings.Copies = 1
+        PrintDialog1.AllowCurrentPage = False
+        PrintDialog1.AllowPrintToFile = False
+        PrintDialog1.AllowSelection = False
+        PrintDialog1.AllowSomePages = False
+
+        result = PrintDialog1.ShowDialog()
+
+        If result = Windows.Forms.DialogResult.OK Then
+            PrintDocument1.Print()
+        End If
+    End Sub
+
 End Class
