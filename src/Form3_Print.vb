@@ -223,7 +223,7 @@ Partial Public Class Form3_Print
     End Sub
 
 
-    Private Sub Pic1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic1.MouseDown
+    Private Sub Pic1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic1.MouseDown, ShapeContainer1.MouseDown
         Dim X As Single = e.X
         Dim Y As Single = e.Y
 
@@ -330,7 +330,7 @@ Partial Public Class Form3_Print
         ww_BodyIX_SV = ww_BodyIX
 
     End Sub
-    Private Sub Pic1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic1.MouseUp
+    Private Sub Pic1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Pic1.MouseUp, ShapeContainer1.MouseUp
         Dim X As Single = e.X
         Dim Y As Single = e.Y
 
@@ -603,7 +603,7 @@ Partial Public Class Form3_Print
         Pic1_MsUp(X, Y)
     End Sub
 
-    Private Sub btnSyosiki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSyosiki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSyosiki.Click
 
         i = ww_BodyIX
 
@@ -990,6 +990,235 @@ Partial Public Class Form3_Print
         If result = Windows.Forms.DialogResult.OK Then
             PrintDocument1.Print()
         End If
+    End Sub
+
+    Private ww_Page As Integer          '次に印刷する人 (地区別集計表では行)
+    Private ww_ListSv As Integer        '印刷の間、画面の人 (ww_ListNow) を覚えておく
+
+    ''' <summary>
+    ''' 地区で選択: 全て表示は 0、ほかは選んだ地区の番号 (TikTbl は地区順、コンボの 1 番目からに当たる)。
+    ''' </summary>
+    Private Sub Cbo_Tik_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cbo_Tik.SelectedIndexChanged
+        If Cbo_Tik.SelectedIndex > 0 Then
+            Sw_P_Tiku = TikTbl(Cbo_Tik.SelectedIndex).code
+        Else
+            Sw_P_Tiku = 0
+        End If
+    End Sub
+
+    Private Sub Cbo_Label_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cbo_Label.SelectedIndexChanged
+        Sw_Seal = Cbo_Label.SelectedIndex + 1
+    End Sub
+
+    ''' <summary>
+    ''' 選んだ項目の文字間: バーは逆向きで、文字間 = 100 - Value。
+    ''' </summary>
+    Private Sub Vsc_Pitch_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles Vsc_Pitch.Scroll
+        ww_Pitch = 100 - e.NewValue
+        Txt_Pitch.Text = ww_Pitch
+        BodyTbl(NOW_POPNo, ww_BodyIX).Pitch = ww_Pitch
+        Sw_P_update = 1
+        Pic1_Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' 左余白と上余白 (mm): 余白 = 25 - Value。今の用紙の PaperTbl と Sw_MrgX/Sw_MrgY に入れます。
+    ''' </summary>
+    Private Sub Vsc_MrgX_Scroll(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ScrollEventArgs) Handles Vsc_MrgX.Scroll, Vsc_MrgY.Scroll
+        If sender Is Vsc_MrgX Then
+            Sw_MrgX = 25 - e.NewValue
+            Txt_MrgX.Text = Sw_MrgX
+            PaperTbl(NOW_POPNo).MrgX = Sw_MrgX
+        Else
+            Sw_MrgY = 25 - e.NewValue
+            Txt_MrgY.Text = Sw_MrgY
+            PaperTbl(NOW_POPNo).MrgY = Sw_MrgY
+        End If
+        Sw_P_update = 1
+        Pic1_Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' 初期値: 今の用紙の枠を 初枠* に戻します。
+    ''' </summary>
+    Private Sub btnInit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInit.Click
+        Dim ww_Item As Integer
+        For ww_Item = 1 To Body_Max_X
+            BodyTbl(NOW_POPNo, ww_Item).Left = BodyTbl(NOW_POPNo, ww_Item).Left_S
+            BodyTbl(NOW_POPNo, ww_Item).Top = BodyTbl(NOW_POPNo, ww_Item).Top_S
+            BodyTbl(NOW_POPNo, ww_Item).Width = BodyTbl(NOW_POPNo, ww_Item).Width_S
+            BodyTbl(NOW_POPNo, ww_Item).Height = BodyTbl(NOW_POPNo, ww_Item).Height_S
+        Next
+        Sw_P_update = 1
+        Pic1_Refresh()
+    End Sub
+
+    ''' <summary>
+    ''' ﾌﾟﾚﾋﾞｭｰ: 印刷と同じページを 一覧 のタブ (Pic2) の PrintPreviewControl1 に出します。
+    ''' </summary>
+    Private Sub Cmd_PV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_PV.Click
+        Dim ww_Ctl As System.Drawing.Printing.PrintController
+        Put_Reg_Rtn()
+        ww_Word1 = ""
+        data_to_Table()
+        Pic2.Visible = True
+        TabControl2.SelectedTab = TabPage2
+        ' Mono の PrintPreviewControl は PrintController を戻さない (そのあとの印刷が紙に出ない) ので、描かせてから戻す
+        ww_Ctl = PrintDocument1.PrintController
+        PrintPreviewControl1.InvalidatePreview()
+        PrintPreviewControl1.Refresh()
+        PrintDocument1.PrintController = ww_Ctl
+    End Sub
+
+    ''' <summary>
+    ''' 印刷とﾌﾟﾚﾋﾞｭｰの始め: 地区が選ばれていればその地区の人だけを残し、地区別集計表では地区ごとの人数を数えます。
+    ''' </summary>
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        Dim ww_Ix As Integer
+        Dim ww_Tik As Integer
+        Dim ww_Cnt As Integer = 0
+        If Sw_P_Tiku > 0 Then
+            For ww_Ix = 1 To typ_Max3
+                If typLine3(ww_Ix).Tiku = Sw_P_Tiku Then
+                    ww_Cnt += 1
+                    typLine3(ww_Cnt) = typLine3(ww_Ix)
+                End If
+            Next
+            typ_Max3 = ww_Cnt
+        End If
+        If Sw_Opt1 = 7 Then
+            Read_Tiku_Rtn()
+            For ww_Tik = 1 To Tik_max
+                TikTbl(ww_Tik).kensuu = 0
+                For ww_Ix = 1 To typ_Max3
+                    If typLine3(ww_Ix).Tiku = TikTbl(ww_Tik).code Then
+                        TikTbl(ww_Tik).kensuu += 1
+                    End If
+                Next
+            Next
+        End If
+        ww_ListSv = ww_ListNow
+        ww_Page = 1
+    End Sub
+
+    Private Sub PrintDocument1_EndPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.EndPrint
+        ww_ListNow = ww_ListSv
+    End Sub
+
+    ''' <summary>
+    ''' 1ページ: はがき・封筒・往復はがきは1人1ページ (Paint12_Moji を Sw_Preview 1 で)、一覧とラベルシールは
+    ''' 入るだけの行。最後の人 (行) までページが続きます。
+    ''' </summary>
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Select Case Sw_Opt1
+            Case 5, 6, 7
+                List_Page_Rtn(e)
+            Case 8
+                Seal_Page_Rtn(e)
+            Case Else
+                ww_ListNow = ww_Page
+                Sw_Preview = 1
+                Paint11_Ritu()
+                Paint12_Moji(e.Graphics, Nothing)
+                ww_Page += 1
+                e.HasMorePages = (ww_Page <= typ_Max3)
+        End Select
+    End Sub
+
+    ''' <summary>
+    ''' 名簿一覧 (1人2行)、チェックリスト (番号・氏名・チェック欄)、地区別集計表 (地区名・人数、最後に合計) の1ページ。
+    ''' </summary>
+    Private Sub List_Page_Rtn(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        Dim grph As Graphics = e.Graphics
+        Dim ww_X As Single = e.MarginBounds.Left
+        Dim ww_Y As Single = e.MarginBounds.Top
+        Dim ww_H As Single = fnt9.GetHeight(grph) + 2
+        Dim ww_Max As Integer = typ_Max3
+        Dim ww_Row As Single = ww_H * 1.5
+        Select Case Sw_Opt1
+            Case 5
+                grph.DrawString("名簿一覧", fnt14, Brushes.Black, ww_X, ww_Y)
+                ww_Y += ww_H * 3
+                grph.DrawString("番号", fnt9, Brushes.Black, ww_X, ww_Y)
+                grph.DrawString("氏名／フリガナ", fnt9, Brushes.Black, ww_X + 30, ww_Y)
+                grph.DrawString("郵便番号", fnt9, Brushes.Black, ww_X + 160, ww_Y)
+                grph.DrawString("住所1／住所2", fnt9, Brushes.Black, ww_X + 220, ww_Y)
+                grph.DrawString("電話番号／携帯番号", fnt9, Brushes.Black, ww_X + 390, ww_Y)
+                ww_Row = ww_H * 2.5
+            Case 6
+                grph.DrawString("チェックリスト", fnt14, Brushes.Black, ww_X, ww_Y)
+                ww_Y += ww_H * 3
+                grph.DrawString("番号", fnt9, Brushes.Black, ww_X, ww_Y)
+                grph.DrawString("氏名", fnt9, Brushes.Black, ww_X + 30, ww_Y)
+            Case 7
+                grph.DrawString("地区別集計表", fnt14, Brushes.Black, ww_X, ww_Y)
+                ww_Y += ww_H * 3
+                grph.DrawString("地区名", fnt9, Brushes.Black, ww_X, ww_Y)
+                grph.DrawString("人数", fnt9, Brushes.Black, ww_X + 150, ww_Y)
+                ww_Max = Tik_max + 1
+        End Select
+        ww_Y += ww_H * 1.5
+        Do While ww_Page <= ww_Max And ww_Y + ww_Row <= e.MarginBounds.Bottom
+            Select Case Sw_Opt1
+                Case 5
+                    With typLine3(ww_Page)
+                        grph.DrawString(.Bango, fnt9, Brushes.Black, ww_X, ww_Y)
+                        grph.DrawString(.Simei, fnt9, Brushes.Black, ww_X + 30, ww_Y)
+                        grph.DrawString(.kana, fnt9, Brushes.Black, ww_X + 30, ww_Y + ww_H)
+                        grph.DrawString(.Post, fnt9, Brushes.Black, ww_X + 160, ww_Y)
+                        grph.DrawString(.Add1, fnt9, Brushes.Black, ww_X + 220, ww_Y)
+                        grph.DrawString(.Add2, fnt9, Brushes.Black, ww_X + 220, ww_Y + ww_H)
+                        grph.DrawString(.Tel, fnt9, Brushes.Black, ww_X + 390, ww_Y)
+                        grph.DrawString(.Ktai, fnt9, Brushes.Black, ww_X + 390, ww_Y + ww_H)
+                    End With
+                Case 6
+                    grph.DrawString(typLine3(ww_Page).Bango, fnt9, Brushes.Black, ww_X, ww_Y)
+                    grph.DrawString(typLine3(ww_Page).Simei, fnt9, Brushes.Black, ww_X + 30, ww_Y)
+                    grph.DrawRectangle(Pens.Black, ww_X + 200, ww_Y, ww_H, ww_H)
+                Case 7
+                    If ww_Page <= Tik_max Then
+                        grph.DrawString(TikTbl(ww_Page).Tikmei, fnt9, Brushes.Black, ww_X, ww_Y)
+                        grph.DrawString(TikTbl(ww_Page).kensuu, fnt9, Brushes.Black, ww_X + 150, ww_Y)
+                    Else
+                        grph.DrawString("合計", fnt9, Brushes.Black, ww_X, ww_Y)
+                        grph.DrawString(typ_Max3, fnt9, Brushes.Black, ww_X + 150, ww_Y)
+                    End If
+            End Select
+            ww_Y += ww_Row
+            ww_Page += 1
+        Loop
+        e.HasMorePages = (ww_Page <= ww_Max)
+    End Sub
+
+    ''' <summary>
+    ''' ラベルシールの1ページ: Cbo_Label で選んだ用紙 (SealTbl(Sw_Seal)) の面に、1人ずつ 〒・住所・氏名。
+    ''' 面の数は 型番 (Kbn)、列の数は 用紙サイズ の「(2列×6段)」の列、段はその商です。
+    ''' </summary>
+    Private Sub Seal_Page_Rtn(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        Dim grph As Graphics = e.Graphics
+        Dim ww_Col As Integer = Val(Mid(SealTbl(Sw_Seal).Size, InStr(SealTbl(Sw_Seal).Size, "(") + 1))
+        Dim ww_Dan As Integer = SealTbl(Sw_Seal).Kbn \ ww_Col
+        Dim ww_W As Single = e.PageBounds.Width / ww_Col
+        Dim ww_Hc As Single = e.PageBounds.Height / ww_Dan
+        Dim ww_H As Single = fnt9.GetHeight(grph) + 2
+        Dim ww_X As Single
+        Dim ww_Y As Single
+        Dim ww_Ix As Integer
+        For ww_Ix = 0 To SealTbl(Sw_Seal).Kbn - 1
+            If ww_Page > typ_Max3 Then
+                Exit For
+            End If
+            ww_X = (ww_Ix Mod ww_Col) * ww_W + 20
+            ww_Y = (ww_Ix \ ww_Col) * ww_Hc + 15
+            With typLine3(ww_Page)
+                grph.DrawString("〒" & .Post, fnt9, Brushes.Black, ww_X, ww_Y)
+                grph.DrawString(.Add1, fnt9, Brushes.Black, ww_X, ww_Y + ww_H)
+                grph.DrawString(.Add2, fnt9, Brushes.Black, ww_X, ww_Y + ww_H * 2)
+                grph.DrawString(.Simei & "　様", fnt11, Brushes.Black, ww_X + 20, ww_Y + ww_H * 3.5)
+            End With
+            ww_Page += 1
+        Next
+        e.HasMorePages = (ww_Page <= typ_Max3)
     End Sub
 
 End Class

@@ -1576,8 +1576,10 @@ Module Senkcom
                         grph.DrawString(Mid(moji, charIdx + 1, 1), drawFont, txtBrush, pLeft + charIdx * ww_Pitch / 3, pTop)
                     Next
                 Else
-                    strFmt.FormatFlags = StringFormatFlags.DirectionVertical
-                    grph.DrawString(moji, drawFont, Brushes.Black, New Point(pLeft, pTop), strFmt)
+                    ' 縦書きは1字ずつ上から下へ (Mono の libgdiplus は DirectionVertical の文字を枠の外へ描く)
+                    For charIdx = 0 To Len(moji) - 1
+                        grph.DrawString(Mid(moji, charIdx + 1, 1), drawFont, Brushes.Black, pLeft, pTop + charIdx * txtWidth / Len(moji))
+                    Next
                 End If
                 grph.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
                 If lab_ix = 99 Then
