@@ -433,9 +433,10 @@ Partial Public Class Form2_Main
         Me.Cursor = Cursors.Default
     End Sub
 
+    '---- 地区の件数は表を読んだ時の数（印刷画面の Load は Tik_max を数え足す）
     Private Function Tiku_Mei_Rtn(ByVal w_code As Integer) As Object
         Dim idx As Integer
-        For idx = 1 To Tik_max
+        For idx = 1 To Column16.Items.Count
             If Tik_code(idx) = w_code Then
                 Return Tik_mei(idx)
             End If
@@ -445,7 +446,7 @@ Partial Public Class Form2_Main
 
     Private Function Tiku_Code_Rtn(ByVal w_mei As Object) As Integer
         Dim idx As Integer
-        For idx = 1 To Tik_max
+        For idx = 1 To Column16.Items.Count
             If Tik_mei(idx) = CNull(w_mei, "") Then
                 Return Tik_code(idx)
             End If

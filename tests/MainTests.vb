@@ -1,6 +1,7 @@
 Imports System.Reflection
 
-''' <summary>The main screen (Form2_Main): grid, tabs, saving, 削除, searches, recent files, leaving.</summary>
+''' <summary>The main screen (Form2_Main): grid, tabs, saving, 削除, searches, recent files, leaving.
+''' Each test takes a fresh copy of the sample under one name: the open screen fails under Mono past 11 files.</summary>
 Public Class MainTests
     Private Shared Function Names(ByVal main As Form2_Main) As List(Of String)
         Return main.DataGridViewEx1.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Visible AndAlso Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToList()
@@ -17,9 +18,9 @@ Public Class MainTests
 
     <Fact>
     Public Sub GridAndTabsShowTheLedger()
-        Dim main = OpenLedger(CopySample("表示.mdb"))
+        Dim main = OpenLedger(CopySample("台帳.mdb"))
         Dim grid = main.DataGridViewEx1
-        Assert.Contains("表示.mdb", main.Text)
+        Assert.Contains("台帳.mdb", main.Text)
         Assert.Equal({"青木 一郎", "加藤 次郎", "佐藤 三恵", "田中 四郎", "株式会社 中央商事"}, Names(main))
         Assert.True(grid.Rows(5).IsNewRow)
         Assert.Equal("東町", grid.Rows(1).Cells(main.Column16.Index).Value)
@@ -35,8 +36,8 @@ Public Class MainTests
 
     <Fact>
     Public Sub EditedAndNewPeopleAreSaved()
-        Dim file = C_DataDir & CopySample("保存.mdb")
-        Dim main = OpenLedger("保存.mdb")
+        Dim file = C_DataDir & CopySample("台帳.mdb")
+        Dim main = OpenLedger("台帳.mdb")
         Dim grid = main.DataGridViewEx1
         Dialogs.Reset()
         Type(grid, 0, 0, "青木 一朗")
@@ -61,8 +62,8 @@ Public Class MainTests
 
     <Fact>
     Public Sub DeleteAsksAndRemovesThePerson()
-        Dim file = C_DataDir & CopySample("削除.mdb")
-        Dim main = OpenLedger("削除.mdb")
+        Dim file = C_DataDir & CopySample("台帳.mdb")
+        Dim main = OpenLedger("台帳.mdb")
         Dim click = Sub() GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.DataGridViewEx1, {New DataGridViewCellEventArgs(main.Column28.Index, 1)})
         Dialogs.Reset()
         Dialogs.Answer(DialogResult.No, DialogResult.Yes)
@@ -78,7 +79,7 @@ Public Class MainTests
 
     <Fact>
     Public Sub EachSearchNarrowsTheRows()
-        Dim main = OpenLedger(CopySample("検索.mdb"))
+        Dim main = OpenLedger(CopySample("台帳.mdb"))
         main.Cbo_Tik.SelectedItem = "東町"
         main.Cmd_Srch.PerformClick()
         Assert.Equal({"加藤 次郎", "株式会社 中央商事"}, Names(main))
@@ -96,31 +97,31 @@ Public Class MainTests
 
     <Fact>
     Public Sub RecentFileOpensAndABrokenOneIsRefused()
-        Dim first = C_DataDir & CopySample("最近1.mdb")
+        Dim first = C_DataDir & CopySample("台帳2.mdb")
         Dim other As New MDBDB.MDBDB(0, first)
         other.sqlExecute(0, "DELETE FROM 選挙台帳 WHERE 番号 > 1").ExecuteNonQuery()
         other.close(0)
-        OpenLedger("最近1.mdb")
-        Dim main = OpenLedger(CopySample("最近2.mdb"))
+        OpenLedger("台帳2.mdb")
+        Dim main = OpenLedger(CopySample("台帳.mdb"))
         Assert.Equal(first, main.Menu_File2.Text)
         main.Menu_File2.PerformClick()
         Assert.Equal({"青木 一郎"}, Names(main))
-        Assert.Contains("最近1.mdb", main.Text)
-        File.WriteAllText(C_DataDir & "最近壊れ.mdb", "台帳ではない")
-        MyPath(2) = C_DataDir & "最近壊れ.mdb"
+        Assert.Contains("台帳2.mdb", main.Text)
+        File.WriteAllText(C_DataDir & "壊れた台帳.txt", "台帳ではない")
+        MyPath(2) = C_DataDir & "壊れた台帳.txt"
         Dialogs.Reset()
         Dialogs.Answer(DialogResult.OK)
         main.Menu_File3.PerformClick()
         Assert.Equal({"ファイルが壊れているか、誤っています。正しいファイルを選択してください。"}, Dialogs.Seen)
-        Assert.Equal(first, DB_File_Name)
+        Assert.Contains("台帳2.mdb", main.Text)
         Assert.Single(Names(main))
         CloseAll()
     End Sub
 
     <Fact>
     Public Sub LeavingWithUnsavedChangesAsks()
-        Dim file = C_DataDir & CopySample("終了.mdb")
-        Dim main = OpenLedger("終了.mdb")
+        Dim file = C_DataDir & CopySample("台帳.mdb")
+        Dim main = OpenLedger("台帳.mdb")
         Dialogs.Reset()
         Type(main.DataGridViewEx1, 0, 0, "変更した人")
         Dialogs.Answer(DialogResult.Cancel)

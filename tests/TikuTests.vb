@@ -13,8 +13,8 @@ Public Class TikuTests
 
     <Fact>
     Public Sub DistrictsAreAddedRenamedAndRemoved()
-        Dim file = C_DataDir & CopySample("地区.mdb")
-        Dim main = OpenLedger("地区.mdb")
+        Dim file = C_DataDir & CopySample("台帳.mdb")
+        Dim main = OpenLedger("台帳.mdb")
         OnTiku(main, Sub(t)
                          t.DataGridView1.Rows(0).Cells(1).Value = "中央町一丁目"
                          t.DataGridView1.Rows.RemoveAt(2)
@@ -35,8 +35,8 @@ Public Class TikuTests
 
     <Fact>
     Public Sub DuplicateCodeAndEmptyNameAreRefused()
-        Dim file = C_DataDir & CopySample("地区誤り.mdb")
-        Dim main = OpenLedger("地区誤り.mdb")
+        Dim file = C_DataDir & CopySample("台帳.mdb")
+        Dim main = OpenLedger("台帳.mdb")
         OnTiku(main, Sub(t)
                          Dim grid = t.DataGridView1
                          grid.Rows.Add("2", "二重")
