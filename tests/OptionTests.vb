@@ -1,14 +1,13 @@
 ''' <summary>The options dialog (Form93_Option): 起動画面を表示する and 初期値.</summary>
 Public Class OptionTests
-    Private Shared Function Options(ByVal action As Action(Of Form93_Option)) As Form93_Option
-        Dim dlg = Forms.Form93_Option
+    ''' <summary>設定 > オプション on the main screen, the dialog handled by the action.</summary>
+    Private Shared Sub Options(ByVal action As Action(Of Form93_Option))
         Dialogs.Queue(Function(f)
                           action(CType(f, Form93_Option))
                           Return DialogResult.None
                       End Function)
-        dlg.ShowDialog()
-        Return dlg
-    End Function
+        Forms.Form2_Main.Menu_Opt.PerformClick()
+    End Sub
 
     <Fact>
     Public Sub StartScreenSettingIsTheOneTheOpenScreenReads()
@@ -32,7 +31,7 @@ Public Class OptionTests
 
     <Fact>
     Public Sub InitialValuesAreSavedByOkAndDroppedByCancel()
-        Start()
+        OpenLedger(CopySample("起動.mdb"))
         SaveSetting(REG_KEY, "SkOpt", "Autosize", "1")
         SaveSetting(REG_KEY, "SkOpt", "Tuku", "/usr/bin/true")
         SaveSetting(REG_KEY, "SkMain", "NextDisp", "0")
@@ -58,7 +57,7 @@ Public Class OptionTests
 
     <Fact>
     Public Sub ReferenceSetsTheMapProgram()
-        Start()
+        OpenLedger(CopySample("起動.mdb"))
         Options(Sub(f)
                     Dialogs.Queue(ChooseFile("/bin/ls"))
                     f.Cmd_Ref.PerformClick()
