@@ -1039,7 +1039,7 @@ Partial Public Class Form3_Print
     End Sub
 
     ''' <summary>
-    ''' 初期値: 今の用紙の枠を 初枠* に戻します。
+    ''' 初期値: 今の用紙の枠を 初枠* に、文字間を 初文字間 に戻します。
     ''' </summary>
     Private Sub btnInit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInit.Click
         Dim ww_Item As Integer
@@ -1048,7 +1048,12 @@ Partial Public Class Form3_Print
             BodyTbl(NOW_POPNo, ww_Item).Top = BodyTbl(NOW_POPNo, ww_Item).Top_S
             BodyTbl(NOW_POPNo, ww_Item).Width = BodyTbl(NOW_POPNo, ww_Item).Width_S
             BodyTbl(NOW_POPNo, ww_Item).Height = BodyTbl(NOW_POPNo, ww_Item).Height_S
+            BodyTbl(NOW_POPNo, ww_Item).Pitch = BodyTbl(NOW_POPNo, ww_Item).Pitch_S
         Next
+        ww_Pitch = CNull(BodyTbl(NOW_POPNo, ww_BodyIX).Pitch, 0)
+        If ww_Pitch <= 10 Or ww_Pitch > 100 Then ww_Pitch = 10
+        Txt_Pitch.Text = ww_Pitch
+        Vsc_Pitch.Value = 100 - ww_Pitch
         Sw_P_update = 1
         Pic1_Refresh()
     End Sub
@@ -1065,6 +1070,8 @@ Partial Public Class Form3_Print
         TabControl2.SelectedTab = TabPage2
         ' Mono の PrintPreviewControl は PrintController を戻さない (そのあとの印刷が紙に出ない) ので、描かせてから戻す
         ww_Ctl = PrintDocument1.PrintController
+        ' 印刷ダイアログが置いた PrintControllerWithStatusDialog のままだと、プレビューは自分の controller を使わずにプリンタへ出す
+        PrintDocument1.PrintController = Nothing
         PrintPreviewControl1.InvalidatePreview()
         PrintPreviewControl1.Refresh()
         PrintDocument1.PrintController = ww_Ctl
@@ -1110,6 +1117,10 @@ Partial Public Class Form3_Print
     ''' 入るだけの行。最後の人 (行) までページが続きます。
     ''' </summary>
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        ' libgdiplus はプリンタの文字を PageUnit によらずポイントで置く: 図形もポイントにし、0.72 倍の変換で両方を 1/100 インチにそろえる
+        ' (Graphics はページをまたいで同じものなので、変換は掛け足さずに置く)
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        e.Graphics.Transform = New Drawing2D.Matrix(0.72, 0, 0, 0.72, 0, 0)
         Select Case Sw_Opt1
             Case 5, 6, 7
                 List_Page_Rtn(e)

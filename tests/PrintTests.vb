@@ -17,11 +17,14 @@ Public Class PrintTests
         Return out.Replace("${HOME}", home)
     End Function
 
-    ''' <summary>Presses 印刷, answers the print dialog with OK and returns the text of each page of the PDF that the printer made.</summary>
-    Private Function PrintPages(ByVal f As Form3_Print) As String()
+    ''' <summary>Presses 印刷, presses the print dialog's OK as a person does and returns the PDF that the printer made.</summary>
+    Private Function PrintPdf(ByVal f As Form3_Print) As String
         Dim since = DateTime.Now.AddSeconds(-1)
         Dialogs.Reset() ' Mono's PrintDialog shows the same form each time, which Dialogs counts as answered
-        Dialogs.Answer(DialogResult.OK)
+        Dialogs.Queue(Function(d)
+                          CType(d.AcceptButton, Button).PerformClick()
+                          Return DialogResult.None
+                      End Function)
         f.Cmd_PRT.PerformClick()
         Dim pdf As String = Nothing
         For n = 1 To 300
@@ -30,6 +33,12 @@ Public Class PrintTests
             If pdf IsNot Nothing AndAlso Run("lpstat", "-o").Trim() = "" Then Exit For
         Next
         Assert.NotNull(pdf)
+        Return pdf
+    End Function
+
+    ''' <summary>Prints and returns the text of each page of the PDF.</summary>
+    Private Function PrintPages(ByVal f As Form3_Print) As String()
+        Dim pdf = PrintPdf(f)
         ' -raw keeps the order of drawing, so a vertical column reads top to bottom
         Dim text = Run("pdftotext", "-raw """ & pdf & """ -").Replace(" ", "").Replace(vbLf, "")
         File.Delete(pdf)
@@ -55,11 +64,30 @@ Public Class PrintTests
         Dim f = OpenPrint()
         f.Opt_Zu0.Checked = True
         f.Opt_P2.Checked = True
-        f.Cmd_PV.PerformClick()
         Dim pages = PrintPages(f)
         Assert.Equal(5, pages.Length)
         Has(pages(0), "1000001中央町一ー二ー三みどり荘", "青木一郎様")
         Has(pages(4), "株式会社中央商事御中")
+        ' ﾌﾟﾚﾋﾞｭｰ after 印刷 holds the same pages: the control keeps StartPage within them
+        f.Cmd_PV.PerformClick()
+        f.PrintPreviewControl1.StartPage = 99
+        Assert.Equal(4, f.PrintPreviewControl1.StartPage)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub PrintedTextLandsWhereTheLayoutPutsIt()
+        Dim f = OpenPrint()
+        f.Opt_Zu3.Checked = True
+        Dim pdf = PrintPdf(f)
+        Dim words = Run("pdftotext", "-bbox """ & pdf & """ -")
+        File.Delete(pdf)
+        ' 往復はがき's 住所1 (中央町一ー二ー三) has its frame at 712 of the layout, 30 wide; printing scales
+        ' the layout by 2.6 * 0.38 and a unit is 1/100 inch, 0.72 point, on the 595-point-wide A4 page.
+        Dim m = Text.RegularExpressions.Regex.Match(words, "xMin=""([0-9.]+)"" yMin=""[0-9.]+"" xMax=""([0-9.]+)""[^>]*>町<")
+        Assert.True(m.Success)
+        Assert.InRange(CDbl(m.Groups(1).Value), 712 * 0.988 * 0.72 - 2, 742 * 0.988 * 0.72)
+        Assert.InRange(CDbl(m.Groups(2).Value), 0, 595)
         CloseAll()
     End Sub
 
@@ -115,7 +143,7 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Public Sub MovedFramePitchAndMarginsAreKeptAndInitialValuesRestoreTheFrames()
+    Public Sub MovedFramePitchAndMarginsAreKeptAndInitialValuesRestoreFramesAndPitch()
         Dim layouts = Path.Combine(ExeDir, "senkyo.mdb")
         Dim saved = Path.GetTempFileName()
         File.Copy(layouts, saved, True)
@@ -140,7 +168,8 @@ Public Class PrintTests
             Assert.Equal("5", Forms.Form3_Print.Txt_MrgX.Text)
             Forms.Form3_Print.btnInit.PerformClick()
             Forms.Form3_Print.Cmd_End.PerformClick()
-            Assert.Equal(162L, Query(layouts, "SELECT 枠左 FROM ボディファイル WHERE 用紙番号 = 1 AND 項目番号 = 4").Rows(0)(0))
+            item = Query(layouts, "SELECT * FROM ボディファイル WHERE 用紙番号 = 1 AND 項目番号 = 4").Rows(0)
+            Assert.Equal({162L, 0L}, {item("枠左"), item("文字間")})
         Finally
             CloseAll()
             File.Copy(saved, layouts, True)
