@@ -5,7 +5,7 @@ Public Class Form1_Open
     Dim sw_Init1 As Integer
 
     '---- ｵｰﾌﾟﾝ時 
-    Private Sub Form1_Open_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Friend Sub Form1_Open_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Try
             Me.Cursor = Cursors.AppStarting
@@ -14,6 +14,7 @@ Public Class Form1_Open
             Sw_Init = 0
 
             sw_Init1 = 0
+            Timer1.Enabled = True
 
             '---- フォーム等 初期処理
             Call InitForm()

@@ -844,6 +844,9 @@ Partial Public Class Form2_Main
             Exit Sub
         End If
         Me.Hide()
+        '---- 明細画面から戻る: 初期画面は Load と同じく今のフォルダを一覧し、選び直す
+        Sw_Kidou_Menu = 1
+        My.Forms.Form1_Open.Form1_Open_Load(Me, EventArgs.Empty)
         My.Forms.Form1_Open.Show()
         My.Forms.Form1_Open.WindowState = FormWindowState.Normal
         If w_opt = 1 Then

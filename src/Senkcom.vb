@@ -1043,7 +1043,7 @@ Module Senkcom
         ' Leaving on anything but OK skips the font setup below, so fnt, fntX and the others stay
         ' Nothing.
         If Sw_Folder = 1 Then
-            rc = MsgBox("""C:\選挙n@vi""フォルダを作成してサンプルをコピーします。", MsgBoxStyle.Exclamation, "標準フォルダ作成")
+            rc = MsgBox("""" & IO.Path.GetDirectoryName(C_DataDir) & """フォルダを作成してサンプルをコピーします。", MsgBoxStyle.Exclamation, "標準フォルダ作成")
             If rc <> 1 Then
                 Exit Sub
             End If

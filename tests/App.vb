@@ -14,6 +14,7 @@ Public Module App
     ''' <summary>Shows the open screen; on a first start the data-folder message is answered OK.</summary>
     Public Function Start() As Form1_Open
         If Not Directory.Exists(C_DataDir) Then Dialogs.Answer(DialogResult.OK)
+        Sw_Kidou_Menu = 0 ' as in a new process, not brought back from the main screen
         Dim open = Forms.Form1_Open
         open.Show()
         Dialogs.Pump(100)
