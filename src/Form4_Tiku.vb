@@ -31,27 +31,38 @@ Public Class Form4_Tiku
 
     Private Sub Cmd_OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_OK.Click
         Dim w_row As DataGridViewRow
-        Dim w_code As Long
-        Dim w_codes As New List(Of Long)
+        Dim w_code As String
+        Dim w_ix As Integer
+        Dim w_iy As Integer
+        Dim w_sw As Integer
 
         DataGridView1.EndEdit()
         '---- チェック：地区は 1～99999999 の整数で重複なし、地区名は必須
-        For Each w_row In DataGridView1.Rows
-            If Not w_row.IsNewRow Then
-                If Not Long.TryParse(Trim(CNull(w_row.Cells(0).Value, "")), Globalization.NumberStyles.None, Nothing, w_code) _
-                        OrElse w_code < 1 OrElse w_code > 99999999 Then
+        For w_ix = 0 To DataGridView1.Rows.Count - 1
+            w_row = DataGridView1.Rows(w_ix)
+            If w_row.IsNewRow = False Then
+                '---- 数字だけ（符号・小数点・空白は不可）
+                w_code = Trim(CNull(w_row.Cells(0).Value, ""))
+                w_sw = 0
+                For w_iy = 1 To Len(w_code)
+                    If Mid(w_code, w_iy, 1) < "0" Or Mid(w_code, w_iy, 1) > "9" Then
+                        w_sw = 1
+                    End If
+                Next
+                If w_code = "" Or w_sw = 1 Or Val(w_code) < 1 Or Val(w_code) > 99999999 Then
                     MsgBox("地区は1～99999999の数字で入力してください。", 48, "地区登録")
                     Exit Sub
                 End If
-                If w_codes.Contains(w_code) Then
-                    MsgBox("地区「" & w_code & "」が重複しています。", 48, "地区登録")
-                    Exit Sub
-                End If
+                For w_iy = 0 To w_ix - 1
+                    If Val(CNull(DataGridView1.Rows(w_iy).Cells(0).Value, "")) = Val(w_code) Then
+                        MsgBox("地区「" & Val(w_code) & "」が重複しています。", 48, "地区登録")
+                        Exit Sub
+                    End If
+                Next
                 If Trim(CNull(w_row.Cells(1).Value, "")) = "" Then
                     MsgBox("地区名を入力してください。", 48, "地区登録")
                     Exit Sub
                 End If
-                w_codes.Add(w_code)
             End If
         Next
 

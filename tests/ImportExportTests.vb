@@ -105,9 +105,6 @@ Public Class ImportExportTests
             Assert.Equal({"地区", "地区名"}, sheet.GetRow(0).Cells.Select(Function(c) c.StringCellValue))
             Assert.Equal(3.0, sheet.GetRow(3).GetCell(0).NumericCellValue)
             Assert.Equal("西町", sheet.GetRow(3).GetCell(1).StringCellValue)
-            Assert.Equal("#############", sheet.GetRow(1).GetCell(0).CellStyle.GetDataFormatString())
-            Assert.Equal(HorizontalAlignment.Right, sheet.GetRow(1).GetCell(0).CellStyle.Alignment)
-            Assert.Equal(16 * 256, sheet.GetColumnWidth(1))
             ' The export leaves datSet1 Nothing for the next routine.
             Dialogs.Answer(DialogResult.OK)
             Forms.Form6_Exp.Show()

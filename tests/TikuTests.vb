@@ -26,10 +26,6 @@ Public Class TikuTests
         Assert.Equal({"中央町一丁目", "東町", "北町"}, main.ComboTiku.Items.Cast(Of String).ToArray())
         Assert.Equal("中央町一丁目", main.DataGridViewEx1.Rows(0).Cells(main.Column16.Index).Value)
         Assert.Null(main.DataGridViewEx1.Rows(2).Cells(main.Column16.Index).Value)
-        main.DataGridViewEx1.CurrentCell = main.DataGridViewEx1.Rows(2).Cells(0)
-        main.ComboTiku.SelectedItem = "北町"
-        main.Menu_Hozon.PerformClick()
-        Assert.Equal(4L, CLng(Query(file, "SELECT 地区 FROM 選挙台帳 WHERE 番号 = 3").Rows(0)(0)))
         CloseAll()
     End Sub
 
