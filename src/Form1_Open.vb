@@ -52,6 +52,7 @@ Public Class Form1_Open
         If Process.GetProcessesByName(vTargetProcessName).Length > 1 Then
             MsgBox("このソフトを複数起動することはできません。", MsgBoxStyle.Exclamation Or MsgBoxStyle.SystemModal Or MsgBoxStyle.MsgBoxSetForeground, Nothing)
             Me.Close()
+            Exit Sub
         End If
         Me.Width = 640
         Me.Height = 448
@@ -417,6 +418,7 @@ L_0100:
             w_file1 = SaveFileDialog1.FileName
             If FileSystem.Dir(w_OrgFile) = "" Then
                 MsgBox("ファイルが壊れているか、誤っています。ORGDB.MDB", 48, "オープン")
+                rc = 0
                 Exit Sub
             End If
             System.IO.File.Copy(w_OrgFile, w_file1, True) '上書きtrue
@@ -434,6 +436,7 @@ L_0100:
                 i = i - 1
             End While
             DB_File_Name_Nm = Trim(w_path)
+            Sw_Path = Microsoft.VisualBasic.Left(w_file1, Len(w_file1) - Len(DB_File_Name_Nm))
 
             rc = -1
         Else
@@ -480,6 +483,7 @@ L_0100:
 
     Private Sub Cmd_Ref_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_Ref.Click
         Dim dlgResult As System.Windows.Forms.DialogResult
+        Dim w_Path As String = Sw_Path
         Try
             If Sw_Path <> "" Then
                 Me.FolderBrowserDialog1.SelectedPath = Sw_Path
@@ -500,7 +504,8 @@ L_0100:
                 Open_Disp_Rtn()
             End If
         Catch ex As Exception
-
+            Sw_Path = w_Path
+            MessageBox.Show(ErrorMessage(ex), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 

@@ -201,7 +201,7 @@ Partial Public Class Form3_Print
 
     Private Sub Cmd_End_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_End.Click
         ' Settings are saved and the database is written before the form closes. An exception in
-        ' any step skips Me.Close, so the form stays open.
+        ' any step is shown and skips Me.Close, so the form stays open.
         Try
             Put_Reg_Rtn()
             SaveSetting(REG_KEY, "SkPrint", "Top", Me.Top)
@@ -218,6 +218,7 @@ Partial Public Class Form3_Print
             Me.Close()
 
         Catch ex As Exception
+            MessageBox.Show(ErrorMessage(ex), Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub

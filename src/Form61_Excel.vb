@@ -83,7 +83,7 @@ Public Class Form61_Excel
     Private Sub Cmd_exp_open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmd_exp_open.Click
         Dim Result As DialogResult
 
-        OpenFileDialog1.Filter = "テキスト(.csv)|*.csv"              ' ファイルの種類をcsvへ
+        OpenFileDialog1.Filter = "Excel表(.xls)(.xlsx)|*.xls;*.xlsx"              ' ファイルの種類をExcelへ
         OpenFileDialog1.FilterIndex = 1
         ' An empty box clears FileName so the dialog does not open with the designer default
         ' "OpenFileDialog1".
@@ -206,6 +206,8 @@ Public Class Form61_Excel
             Sw_Rc = 0
         Catch ex
             MsgBox("保存に失敗しました(Excelのバージョンが違います。オプションで指定してください。)", MsgBoxStyle.Exclamation, "エラー")
+            objBook.Close(SaveChanges:=False)
+            objEX.Quit()
             Sw_Rc = 1
         End Try
 
@@ -363,6 +365,8 @@ Public Class Form61_Excel
             Sw_Rc = 0
         Catch ex
             MsgBox("保存に失敗しました(Excelのバージョンが違います。オプションで指定してください。)", MsgBoxStyle.Exclamation, "エラー")
+            objBook.Close(SaveChanges:=False)
+            objEX.Quit()
             Sw_Rc = 1
         End Try
 

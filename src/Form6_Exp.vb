@@ -99,9 +99,9 @@ Public Class Form6_Exp
         With datSet1
             For j = 0 To .Tables("地区台帳").Rows.Count - 1
                 ' The district code is written unquoted as a number, and null becomes 0. The name
-                ' is quoted, and null becomes an empty string.
+                ' is quoted with its own quotes doubled, and null becomes an empty string.
                 Buf = CNull(.Tables("地区台帳").Rows(j)("地区"), 0)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("地区台帳").Rows(j)("地区名"), "") & Chr(34) & ""
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("地区台帳").Rows(j)("地区名"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34) & ""
                 sw.WriteLine(Buf)
             Next
         End With
@@ -156,38 +156,38 @@ Public Class Form6_Exp
         With datSet1
             For j = 0 To .Tables("選挙台帳").Rows.Count - 1
                 ' Only 番号 and 家族数 are written unquoted, with null as 0. Every other field is
-                ' quoted, with null as an empty string.
+                ' quoted, with null as an empty string; quotes in a text are doubled.
                 Buf = CNull(.Tables("選挙台帳").Rows(j)("番号"), 0)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("氏名"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("フリガナ"), "") & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("氏名"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("フリガナ"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
                 Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("地区"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("郵便番号"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("住所1"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("住所2"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("電話番号"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("携帯番号"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("家族1"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("家族2"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("家族3"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("家族4"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("家族5"), "") & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("郵便番号"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("住所1"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("住所2"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("電話番号"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("携帯番号"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("家族1"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("家族2"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("家族3"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("家族4"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("家族5"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
                 Buf = Buf & "," & CNull(.Tables("選挙台帳").Rows(j)("家族数"), 0)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("紹介者1"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("紹介者2"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("紹介者3"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("グループ1"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("グループ2"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("グループ3"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("メール"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("趣味"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("備考"), "") & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("紹介者1"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("紹介者2"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("紹介者3"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("グループ1"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("グループ2"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("グループ3"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("メール"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("趣味"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("備考"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
                 Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("マーク1"), "") & Chr(34)
                 Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("マーク2"), "") & Chr(34)
                 Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("マーク3"), "") & Chr(34)
                 Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("マーク4"), "") & Chr(34)
                 Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("マーク5"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("登録日"), "") & Chr(34)
-                Buf = Buf & "," & Chr(34) & CNull(.Tables("選挙台帳").Rows(j)("変更日"), "") & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("登録日"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
+                Buf = Buf & "," & Chr(34) & Replace(CNull(.Tables("選挙台帳").Rows(j)("変更日"), ""), Chr(34), Chr(34) & Chr(34)) & Chr(34)
                 sw.WriteLine(Buf)
             Next
         End With
@@ -201,12 +201,17 @@ Public Class Form6_Exp
         ' The completion message below reports success whenever Sw_Rc is still 0 after the export.
         Sw_Rc = 0
         ' Index -1 never reaches this point, because the click handler rejects it first.
-        Select Case Cbo_exp.SelectedIndex
-            Case 0
-                Exp_Tiku_Rtn()
-            Case 1
-                Exp_Kojin_Rtn()
-        End Select
+        ' A file that cannot be written (open elsewhere, read-only, no such folder) sets Sw_Rc to 1.
+        Try
+            Select Case Cbo_exp.SelectedIndex
+                Case 0
+                    Exp_Tiku_Rtn()
+                Case 1
+                    Exp_Kojin_Rtn()
+            End Select
+        Catch ex As Exception
+            Sw_Rc = 1
+        End Try
 
 
         Me.Cursor = System.Windows.Forms.Cursors.Default

@@ -108,8 +108,11 @@ Public Class Form7_Imp
         Me.Cursor = System.Windows.Forms.Cursors.Default
         '
         List1.Items.Clear()
-        ' Must be cleared before each run. In the shown routines only the CSV readers set it, to
-        ' 2, when they stop early.
+        ' Both buttons wait while the rows are read, since the readers let events run.
+        Cmd_imp_Text.Enabled = False
+        Cmd_OK.Enabled = False
+        ' Must be cleared before each run. The CSV readers set it to 2 when they stop early, the
+        ' Excel readers to 1 when a row throws.
         Sw_Rc = 0
         Select Case Cbo_imp.SelectedIndex
 
@@ -131,11 +134,13 @@ Public Class Form7_Imp
                 Sleep(ww_MdbTime * 1000)
 
         End Select
+        Cmd_imp_Text.Enabled = True
+        Cmd_OK.Enabled = True
         '
         Me.Cursor = System.Windows.Forms.Cursors.Default
         '
         If Sw_Rc = 0 Then
-            ' Excel imports always reach this message, because their routines set Sw_Rc only to 0.
+            ' Excel imports reach this message unless a row threw, which sets Sw_Rc to 1.
             MsgBox("終了しました｡", MsgBoxStyle.Information, "インポート")
         Else
             MsgBox("エラーがありました！", MsgBoxStyle.Exclamation, "インポート")
@@ -271,8 +276,7 @@ Public Class Form7_Imp
             End If
             '
             List1.Items.Add(Buf)
-            ' Lets the list repaint during a long import. The buttons also stay clickable
-            ' meanwhile.
+            ' Lets the list repaint during a long import. 実行 and OK are disabled meanwhile.
             Application.DoEvents()
             '
         End While
@@ -453,8 +457,8 @@ Public Class Form7_Imp
                     If UCase(ON_text(27)) = "TRUE" Then strSQL = strSQL & " True," Else strSQL = strSQL & " False,"
                     If UCase(ON_text(28)) = "TRUE" Then strSQL = strSQL & " True," Else strSQL = strSQL & " False,"
                     If UCase(ON_text(29)) = "TRUE" Then strSQL = strSQL & " True," Else strSQL = strSQL & " False,"
-                    strSQL = strSQL & "'" & SqlText(CNull(ON_text(31), " ")) & "',"
-                    strSQL = strSQL & "'" & SqlText(CNull(ON_text(32), " ")) & "'"
+                    strSQL = strSQL & "'" & SqlText(CNull(Microsoft.VisualBasic.Left(ON_text(31), 10), " ")) & "',"
+                    strSQL = strSQL & "'" & SqlText(CNull(Microsoft.VisualBasic.Left(ON_text(32), 10), " ")) & "'"
                     strSQL = strSQL & ")"
                 End If
                 sqlCmd = (sqlDb(0).sqlExecute(0, strSQL))
@@ -503,8 +507,8 @@ Public Class Form7_Imp
         Sw_Rc = 0
         '
         r = 0
-        ' Any exception inside the loop ends the import at that row. Nothing is reported, and
-        ' Sw_Rc stays 0.
+        ' Any exception inside the loop ends the import at that row and sets Sw_Rc to 1, so the
+        ' error message is shown.
         Try
             ' r is 9 only for the end of data. It is reset to 0 for each row, then set to 3 for a
             ' heading or 1 for a length error.
@@ -577,6 +581,7 @@ Public Class Form7_Imp
                 '
             End While
         Catch ex As Exception
+            Sw_Rc = 1
         End Try
         obj = Nothing
 
@@ -819,6 +824,7 @@ Public Class Form7_Imp
                 '
             End While
         Catch ex As Exception
+            Sw_Rc = 1
         End Try
         obj = Nothing
         '

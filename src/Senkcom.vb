@@ -1531,7 +1531,7 @@ Module Senkcom
                 ' Names containing 会社, 法人 or 株 get 御中, all others 様, after a full-width space.
                 ' Paint12_DotSet applies the same rule when sizing, so the two must stay in step.
                 If lab_ix = 4 Then
-                    If moji.IndexOf("会社") > 0 Or moji.IndexOf("法人") > 0 Or moji.IndexOf("株") > 0 Then
+                    If moji.IndexOf("会社") >= 0 Or moji.IndexOf("法人") >= 0 Or moji.IndexOf("株") >= 0 Then
                         moji = typLine3(ww_ListNow).Simei & "　御中"
                     Else
                         moji = typLine3(ww_ListNow).Simei & "　様"
@@ -1659,7 +1659,7 @@ Module Senkcom
                 End Select
             End If
             If lab_ix = 4 Then
-                If moji.IndexOf("会社") > 0 Or moji.IndexOf("法人") > 0 Or moji.IndexOf("株") > 0 Then
+                If moji.IndexOf("会社") >= 0 Or moji.IndexOf("法人") >= 0 Or moji.IndexOf("株") >= 0 Then
                     moji = typLine3(ww_ListNow).Simei & "　御中"
                 Else
                     moji = typLine3(ww_ListNow).Simei & "　様"
@@ -1715,35 +1715,35 @@ Module Senkcom
             End If
             If txtSize.Width >= maxWidth Or txtSize.Height >= maxHeight Then
                 ' Stops at the first size whose width or height goes past the frame, and keeps
-                ' that size. The 30 pt test counts equality as a hit but this loop does not. If
-                ' nothing goes past, j stays 0 and the odd sizes from 31 are tried below.
+                ' the size before it. The 30 pt test counts equality as a hit but this loop does
+                ' not. If nothing goes past, j stays 0 and the odd sizes from 31 are tried below.
                 For i = 4 To 30
                     testFont = New Font(fontName, i, fontsty)
                     txtSize = grph.MeasureString(moji, testFont, 30000, strFmt)
                     If txtSize.Width > maxWidth Then
-                        j = i
+                        j = i - 1
                         Exit For
                     End If
                     If txtSize.Height > maxHeight Then
-                        j = i
+                        j = i - 1
                         Exit For
                     End If
                 Next
             Else
                 testFont = New Font(fontName, 60, fontsty)
                 txtSize = grph.MeasureString(moji, testFont, 30000, strFmt)
-                ' Text that still fits at 60 pt is probed at 115 and 300. Overflow at either gives
-                ' 28; fitting at 300 gives 300.
+                ' Text that still fits at 60 pt is probed at 115 and 300. Overflow at either keeps
+                ' the size probed before it (60 or 115); fitting at 300 gives 300.
                 If Not (txtSize.Width >= maxWidth Or txtSize.Height >= maxHeight) Then
                     testFont = New Font(fontName, 115, fontsty)
                     txtSize = grph.MeasureString(moji, testFont, 30000, strFmt)
                     If txtSize.Width >= maxWidth Or txtSize.Height >= maxHeight Then
-                        j = 28
+                        j = 60
                     Else
                         testFont = New Font(fontName, 300, fontsty)
                         txtSize = grph.MeasureString(moji, testFont, 30000, strFmt)
                         If txtSize.Width >= maxWidth Or txtSize.Height >= maxHeight Then
-                            j = 28
+                            j = 115
                         Else
                             j = 300
                         End If
@@ -1838,7 +1838,7 @@ Module Senkcom
                     .Kazk3 = CNull(datSet1.Tables("選挙台帳").Rows(idx)("家族3"), "")
                     .Kazk4 = CNull(datSet1.Tables("選挙台帳").Rows(idx)("家族4"), "")
                     .Kazk5 = CNull(datSet1.Tables("選挙台帳").Rows(idx)("家族5"), "")
-                    .Kazks = CNull(datSet1.Tables("選挙台帳").Rows(idx)("家族数"), "")
+                    .Kazks = CNull(datSet1.Tables("選挙台帳").Rows(idx)("家族数"), 0)
                     .Syok1 = CNull(datSet1.Tables("選挙台帳").Rows(idx)("紹介者1"), "")
                     .Syok2 = CNull(datSet1.Tables("選挙台帳").Rows(idx)("紹介者2"), "")
                     .Syok3 = CNull(datSet1.Tables("選挙台帳").Rows(idx)("紹介者3"), "")

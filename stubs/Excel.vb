@@ -2,7 +2,7 @@
 ' GetObject(file) opens through COM: neither can be had here. Only the members that エクセル作成
 ' and インポート call, late bound: Workbooks.Add, Worksheets.Add(Count:=, before:=),
 ' Worksheets(n), Name, Cells(r, c) with ColumnWidth, HorizontalAlignment, NumberFormatLocal and
-' Value, SaveAs(filename:=), Close and Quit. NPOI does the real work: SaveAs writes .xlsx, or .xls
+' Value, SaveAs(filename:=), Close(SaveChanges:=) and Quit. NPOI does the real work: SaveAs writes .xlsx, or .xls
 ' for any other name, and Open reads the first sheet of a .xls or .xlsx.
 Imports System.IO
 Imports System.Runtime.InteropServices
@@ -75,7 +75,7 @@ Namespace Excel
             End Using
         End Sub
 
-        Public Sub Close()
+        Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
         End Sub
     End Class
 

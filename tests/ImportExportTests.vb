@@ -39,11 +39,11 @@ Public Class ImportExportTests
     End Function
 
     <Fact>
-    Public Sub ExportWritesShiftJisCsvAndRefusesMissingChoices()
-        OpenCopy("出力.mdb")
+    Public Sub ExportWritesShiftJisCsvAndRefusesMissingChoicesAndAFileItCannotWrite()
+        Query(OpenCopy("出力.mdb"), "UPDATE 選挙台帳 SET 備考 = '19"" テレビ, 2台' WHERE 番号 = 1")
         Dim f = Forms.Form6_Exp
         f.Show()
-        Dialogs.Answer(DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK)
+        Dialogs.Answer(DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK)
         f.Txt_exp_file.Text = ""
         f.Cmd_exp_Text.PerformClick()
         f.Txt_exp_file.Text = C_DataDir & "x.csv"
@@ -57,7 +57,15 @@ Public Class ImportExportTests
         Dim lines = File.ReadAllLines(C_DataDir & "Kojin.CSV", SJis)
         Assert.Equal(Query(C_DataDir & "出力.mdb", "SELECT * FROM 選挙台帳").Rows.Count, lines.Length)
         Assert.StartsWith("1,""青木 一郎"",""アオキ イチロウ"",""1"",""100-0001"",""中央町1-2-3""", lines(0))
-        Assert.Equal({"テキストファイルが指定されていません。", "データの種類が指定されていません。", "正常終了しました｡", "正常終了しました｡"}, Dialogs.Seen)
+        ' a quote in a text is doubled, so the row keeps its 31 fields
+        Using parser As New FileIO.TextFieldParser(New StringReader(lines(0))) With {.Delimiters = {","}, .HasFieldsEnclosedInQuotes = True}
+            Dim fields = parser.ReadFields()
+            Assert.Equal(31, fields.Length)
+            Assert.Equal("19"" テレビ, 2台", fields(23))
+        End Using
+        f.Txt_exp_file.Text = C_DataDir & "ない" & C_Sep & "x.csv"
+        f.Cmd_exp_Text.PerformClick()
+        Assert.Equal({"テキストファイルが指定されていません。", "データの種類が指定されていません。", "正常終了しました｡", "正常終了しました｡", "エクスポートに失敗しました！"}, Dialogs.Seen)
         CloseAll()
     End Sub
 
@@ -78,6 +86,45 @@ Public Class ImportExportTests
         Forms.Form7_Imp.Txt_imp_file.Text = C_DataDir & "ない.csv"
         Forms.Form7_Imp.Cmd_imp_Text.PerformClick()
         Assert.Equal({"終了しました｡", "終了しました｡", "テキストファイルが存在しません。"}, Dialogs.Seen)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub ImportButtonsWaitUntilTheLastRowIsRead()
+        Dim ledger = OpenCopy("長い.mdb")
+        Dim file = C_DataDir & "長い.csv"
+        IO.File.WriteAllLines(file, Enumerable.Range(100, 200).Select(Function(n) n & ",人" & n))
+        Dim f = Forms.Form7_Imp
+        ' OK pressed while the rows are read
+        Dim press As New Timer With {.Interval = 10}
+        AddHandler press.Tick, Sub()
+                                   press.Stop()
+                                   f.Cmd_OK.PerformClick()
+                               End Sub
+        press.Start()
+        Import(1, file, False)
+        Assert.False(f.IsDisposed)
+        Assert.Equal(205, Query(ledger, "SELECT * FROM 選挙台帳").Rows.Count)
+        Assert.True(f.Cmd_OK.Enabled)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub ExcelImportReportsARowThatFails()
+        OpenCopy("表誤.mdb")
+        Dim file = C_DataDir & "誤り.xlsx"
+        ' a district code 1.5 and a 番号 A12 are no numbers that the ledger can store
+        For Each kind In {0, 1}
+            Dim book As New NPOI.XSSF.UserModel.XSSFWorkbook()
+            Dim row = book.CreateSheet("誤り").CreateRow(0)
+            row.CreateCell(0).SetCellValue(If(kind = 0, "1.5", "A12"))
+            row.CreateCell(1).SetCellValue("誤り")
+            Using fs As New FileStream(file, FileMode.Create)
+                book.Write(fs)
+            End Using
+            Import(kind, file, False)
+        Next
+        Assert.Equal({"エラーがありました！", "エラーがありました！"}, Dialogs.Seen)
         CloseAll()
     End Sub
 

@@ -2,9 +2,10 @@ Imports System.Reflection
 
 ''' <summary>The print screen (印刷とﾌﾟﾚﾋﾞｭｰ): pages on the PDF printer, the ranges, the lists, the layout editor.</summary>
 Public Class PrintTests
-    ''' <summary>Opens the print screen on a copy of the sample as the main screen's 印刷 does.</summary>
-    Private Function OpenPrint() As Form3_Print
+    ''' <summary>Opens the print screen on a copy of the sample (changed by sql) as the main screen's 印刷 does.</summary>
+    Private Function OpenPrint(Optional ByVal sql As String = Nothing) As Form3_Print
         OpenLedger(CopySample("印刷.mdb"))
+        If sql IsNot Nothing Then Query(C_DataDir & "印刷.mdb", sql)
         Forms.Form3_Print.Show()
         Dialogs.Pump(100)
         Return Forms.Form3_Print
@@ -61,7 +62,8 @@ Public Class PrintTests
 
     <Fact>
     Public Sub HagakiForAllPrintsOnePagePerPersonWithTheirName()
-        Dim f = OpenPrint()
+        ' a person with no 家族数 is read with the others
+        Dim f = OpenPrint("UPDATE 選挙台帳 SET 家族数 = NULL WHERE 番号 = 1")
         f.Opt_Zu0.Checked = True
         f.Opt_P2.Checked = True
         Dim pages = PrintPages(f)
@@ -88,6 +90,23 @@ Public Class PrintTests
         Assert.True(m.Success)
         Assert.InRange(CDbl(m.Groups(1).Value), 712 * 0.988 * 0.72 - 2, 742 * 0.988 * 0.72)
         Assert.InRange(CDbl(m.Groups(2).Value), 0, 595)
+        CloseAll()
+    End Sub
+
+    <Fact>
+    Public Sub FieldSizeIsTheLargestThatFitsItsFrame()
+        Dim f = OpenPrint()
+        f.Opt_Zu0.Checked = True
+        Dialogs.Pump(100)
+        ' はがき's 住所1 (中央町一ー二ー三) on the screen: no 30-point column fits its 30-wide frame
+        Using g = Graphics.FromImage(f.Pic1.BackgroundImage)
+            lab_ix = 2
+            Paint12_DotSet(g, FontStyle.Regular)
+            Dim format As New StringFormat With {.FormatFlags = StringFormatFlags.DirectionVertical}
+            Dim width = Function(size As Single) g.MeasureString(Moji_Tate(typLine3(ww_ListNow).Add1), New Font(C_Font, size), 30000, format).Width
+            Assert.InRange(width(ww_dot), 0, BodyTbl(1, 2).Width * C_Pix)
+            Assert.True(width(ww_dot + 1) > BodyTbl(1, 2).Width * C_Pix)
+        End Using
         CloseAll()
     End Sub
 
@@ -159,6 +178,14 @@ Public Class PrintTests
             Scroll(f.Vsc_MrgX, 20)
             Scroll(f.Vsc_MrgY, 22)
             Assert.Equal("40", f.Txt_Pitch.Text)
+            ' 終了 with the layout file gone says why and stays open
+            File.Move(layouts, layouts & ".away")
+            Dialogs.Reset()
+            Dialogs.Answer(DialogResult.OK)
+            f.Cmd_End.PerformClick()
+            File.Move(layouts & ".away", layouts)
+            Assert.Equal(1, Dialogs.Seen.Count)
+            Assert.True(f.Visible)
             f.Cmd_End.PerformClick()
             Dim item = Query(layouts, "SELECT * FROM ボディファイル WHERE 用紙番号 = 1 AND 項目番号 = 4").Rows(0)
             Assert.Equal({172L, 158L, 40L}, {item("枠左"), item("枠上"), item("文字間")})
