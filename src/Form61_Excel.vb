@@ -2,22 +2,22 @@ Public Class Form61_Excel
     Dim FileName1 As String
 
     Private Sub Form61_Excel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim Val_Sub, Val_Work As Integer
+        Dim LLeft, LTop As Integer
 
         Me.Cursor = Cursors.WaitCursor
 
         ' Val returns a Double, which is stored here as an Integer. A missing key yields the
         ' default "0".
-        Val_Sub = Val(GetSetting(REG_KEY, "SkExcel", "Left", "0"))
-        Val_Work = Val(GetSetting(REG_KEY, "SkExcel", "Top", "0"))
+        LLeft = Val(GetSetting(REG_KEY, "SkExcel", "Left", "0"))
+        LTop = Val(GetSetting(REG_KEY, "SkExcel", "Top", "0"))
         ' And binds tighter than Or, so this reads as (both zero) Or (sum over 2000). The form is
         ' centred on first use, when the defaults of "0" come back, or when the saved position
         ' adds up beyond 2000.
-        If Val_Sub = 0 And Val_Work = 0 Or Val_Sub + Val_Work > 2000 Then
+        If LLeft = 0 And LTop = 0 Or LLeft + LTop > 2000 Then
             Me.StartPosition = FormStartPosition.CenterScreen
         Else
-            Me.Left = Val_Sub
-            Me.Top = Val_Work
+            Me.Left = LLeft
+            Me.Top = LTop
         End If
 
         Cbo_exp.Items.Clear()

@@ -12,20 +12,20 @@ Public Class Form6_Exp
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
         'フォームの位置を設定する
-        Dim strLeft As Integer
-        Dim strTop As Integer
+        Dim LLeft As Integer
+        Dim LTop As Integer
 
-        strLeft = Val(GetSetting(Senkcom.REG_KEY, "SkExp", "Left", "0"))
-        strTop = Val(GetSetting(Senkcom.REG_KEY, "SkExp", "Top", "0"))
+        LLeft = Val(GetSetting(Senkcom.REG_KEY, "SkExp", "Left", "0"))
+        LTop = Val(GetSetting(Senkcom.REG_KEY, "SkExp", "Top", "0"))
 
         ' A saved position of 0,0 means nothing was stored yet, because the defaults above are
         ' "0". A sum above 2000 is also treated as unusable. For example, Left 1500 and Top 600
         ' give 2100, so the form is centered instead.
-        If (strLeft = 0 And strTop = 0) Or (strLeft + strTop) > 2000 Then
+        If (LLeft = 0 And LTop = 0) Or (LLeft + LTop) > 2000 Then
             Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Else
-            Me.Left = strLeft
-            Me.Top = strTop
+            Me.Left = LLeft
+            Me.Top = LTop
         End If
         ' The order of these items fixes the SelectedIndex values used elsewhere: 0 exports the
         ' district list and 1 exports the personal records.

@@ -15,18 +15,16 @@ Public Class Form7_Imp
         '
         Me.Cursor = Cursors.WaitCursor
         '
-        Dim Top, Left As Integer
+        Dim LLeft, LTop As Integer
         '
-        Top = Val(GetSetting(REG_KEY, "SkImp", "Left", "0"))
-        Left = Val(GetSetting(REG_KEY, "SkImp", "Top", "0"))
-        ' Top here holds the saved Left value and Left holds the saved Top value, and the two are
-        ' applied crosswise below, so each edge gets back its own saved value. Nothing saved (both
-        ' 0) or a sum over 2000 centers the form instead, e.g. 1500 + 600 = 2100.
-        If (Top = 0 And Left = 0) Or (Top + Left > 2000) Then
+        LLeft = Val(GetSetting(REG_KEY, "SkImp", "Left", "0"))
+        LTop = Val(GetSetting(REG_KEY, "SkImp", "Top", "0"))
+        ' Nothing saved (both 0) or a sum over 2000 centers the form instead, e.g. 1500 + 600 = 2100.
+        If (LLeft = 0 And LTop = 0) Or (LLeft + LTop > 2000) Then
             Me.StartPosition = FormStartPosition.CenterScreen
         Else
-            Me.Left = Top
-            Me.Top = Left
+            Me.Left = LLeft
+            Me.Top = LTop
         End If
         '
         Cbo_imp.Items.Clear()
