@@ -57,7 +57,7 @@ Public Class Form1_Open
         Me.Width = 640
         Me.Height = 448
 
-        Label_Version.Text = "Ver.2.01(2239)"
+        Label_Version.Text = "Ver." & C_Version
         If Sw_Kidou_Menu = 0 Then
             Call Init_rtn()
 
@@ -457,7 +457,7 @@ L_0100:
         End If
         If w_sw = 0 Then
             rc = MsgBox("""C:\選挙n@vi""を作成しますか？", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "標準フォルダ作成")
-            If rc = 6 Then
+            If rc = MsgBoxResult.Yes Then
                 Call MkDir_rtn()
                 Call Open_Disp_Rtn()
             End If

@@ -27,8 +27,8 @@ Partial Public Class Form3_Print
             Me.Top = ww_Top
         End If
         '
-        Me.Width = 1034
-        Me.Height = 756
+        Me.Width = C_FRM_WIDTH1
+        Me.Height = C_FRM_HEIGHT1
         '
         Cursor = Cursors.Default
 

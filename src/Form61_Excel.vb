@@ -182,9 +182,7 @@ Public Class Form61_Excel
         For j = 0 To datSet2.Tables("地区台帳").Rows.Count - 1
             M = M + 1
             Col = 1
-            ' -4152 is Excel's right-alignment constant, written as a number because the Excel
-            ' object is late bound.
-            objSheet.Cells(M, Col).HorizontalAlignment = -4152                          '   右詰め
+            objSheet.Cells(M, Col).HorizontalAlignment = xlHAlignRight                  '   右詰め
             ' The format is set before the value so the number is shown as plain digits. With this
             ' format a 0 shows as an empty cell.
             objSheet.Cells(M, Col).NumberFormatLocal = "#############"                  '   文字列
@@ -289,7 +287,7 @@ Public Class Form61_Excel
         For j = 0 To datSet1.Tables("選挙台帳").Rows.Count - 1
             M = M + 1
             Col = 1
-            objSheet.Cells(M, Col).HorizontalAlignment = -4152                          '   右詰め
+            objSheet.Cells(M, Col).HorizontalAlignment = xlHAlignRight                  '   右詰め
             objSheet.Cells(M, Col).NumberFormatLocal = "#############"                  '   文字列
             objSheet.Cells(M, Col).Value = CNull(datSet1.Tables("選挙台帳").Rows(j).Item("番号"), 0)
             Col = 2

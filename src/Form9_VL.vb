@@ -40,7 +40,7 @@ Public Class Form9_VL
         Else
             LabelUser.Text = MyUser & "　様"
         End If
-        Label_Version.Text = "2.01(2239)"
+        Label_Version.Text = C_Version
         '
         Me.Height = 485
         Me.Width = 530

@@ -1044,7 +1044,7 @@ Module Senkcom
         ' Nothing.
         If Sw_Folder = 1 Then
             rc = MsgBox("""" & IO.Path.GetDirectoryName(C_DataDir) & """フォルダを作成してサンプルをコピーします。", MsgBoxStyle.Exclamation, "標準フォルダ作成")
-            If rc <> 1 Then
+            If rc <> MsgBoxResult.Ok Then
                 Exit Sub
             End If
             MkDir_rtn()
