@@ -129,10 +129,6 @@ Public Class Form1_Open
     Private Sub Open_Disp_Rtn()
         Dim vFile_On_Path As String
         Dim files() As String
-        Dim lbuff As String
-        Dim d(3) As String
-        Dim p As String = ""
-        Dim MaxL As Long
         Dim Temp1 As String
         Dim wk_Flag As Integer
 
@@ -145,7 +141,6 @@ Public Class Form1_Open
         '--- 最後のパスを残し、他を削除(最後の￥まで)
 
         Temp1 = Sw_Path
-        wk_Flag = 0
 
         vFile_On_Path = Temp1
         wk_Flag = 0
@@ -188,8 +183,7 @@ L_0100:
             .BeginUpdate()
             .Columns.Clear()
             For i = 1 To Mdb_Max
-                d(1) = CNull(MdbTbl(i).FileN, "")
-                .Items.Add(New ListViewItem(New String() {d(1)}))
+                .Items.Add(New ListViewItem(New String() {CNull(MdbTbl(i).FileN, "")}))
             Next
 
             .Columns.Add(Sw_Path & "(ファイル名)", 472, HorizontalAlignment.Left)

@@ -232,7 +232,6 @@ Partial Public Class Form3_Print
     End Sub
     Private Sub Pic1_MsDown(ByVal X, ByVal Y)
 
-        Dim CCol(3) As String
         Dim wSts As Integer
         Dim wWK As Long
         Dim px As Integer
@@ -566,15 +565,12 @@ Partial Public Class Form3_Print
     End Sub
 
     Private Sub Shape1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Shape1.MouseDown
-        Dim Button As Integer
-        Dim Shift As Integer
         Dim X As Single
         Dim Y As Single
         ' Shape events report coordinates relative to the shape. Adding its Left and Top makes
         ' them comparable with Shape1's bounds.
         X = e.X + Shape1.Left
         Y = e.Y + Shape1.Top
-        Button = e.Button
 
         Pic1_MsDown(X, Y)
 
@@ -608,9 +604,7 @@ Partial Public Class Form3_Print
 
         i = ww_BodyIX
 
-        Dim style As System.Drawing.FontStyle
-        style = System.Drawing.FontStyle.Regular
-        Label1.Font = New System.Drawing.Font(BodyTbl(NOW_POPNo, ww_BodyIX).Font, 9, style)
+        Label1.Font = New System.Drawing.Font(BodyTbl(NOW_POPNo, ww_BodyIX).Font, 9, System.Drawing.FontStyle.Regular)
 
         Try
 
@@ -756,18 +750,14 @@ Partial Public Class Form3_Print
         Sw_Preview = 1
 
         Dim ps As Printing.PaperSize
-        Dim _kind As System.Drawing.Printing.PaperKind
-        Dim s As String = ""
 
 
         ' If the printer offers no A4 size, the default paper is left unchanged. If several sizes
         ' are A4, the last one wins.
-        _kind = Drawing.Printing.PaperKind.A4
-
         ' 順番に、すべての用紙サイズを調べる
         For Each ps In Me.PrintDocument1.PrinterSettings.PaperSizes
             ' 用紙の種類を調べる
-            If ps.Kind = _kind Then
+            If ps.Kind = Drawing.Printing.PaperKind.A4 Then
                 PrintDocument1.DefaultPageSettings.PaperSize = ps
             End If
 

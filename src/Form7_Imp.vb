@@ -192,7 +192,7 @@ Public Class Form7_Imp
             ' row fails, the table is left emptied and only partly refilled.
             sqlDb(0).BeginTransaction(0)
             strSQL = "DELETE FROM 地区台帳 "
-            sqlCmd = (sqlDb(0).sqlExecute(0, strSQL))
+            sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
             sqlCmd.ExecuteNonQuery()
             sqlDb(0).CommitTransaction(0)
             List1.Items.Clear()
@@ -268,7 +268,7 @@ Public Class Form7_Imp
                     strSQL = strSQL & "'" & SqlText(CNull(ON_text(2), " ")) & "'"
                     strSQL = strSQL & ")"
                 End If
-                sqlCmd = (sqlDb(0).sqlExecute(0, strSQL))
+                sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
                 sqlCmd.ExecuteNonQuery()
                 datSet2 = Nothing
             End If
@@ -297,7 +297,7 @@ Public Class Form7_Imp
             ' still leaves 選挙台帳 empty.
             sqlDb(0).BeginTransaction(0)
             strSQL = "DELETE FROM 選挙台帳 "
-            sqlCmd = (sqlDb(0).sqlExecute(0, strSQL))
+            sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
             sqlCmd.ExecuteNonQuery()
             sqlDb(0).CommitTransaction(0)
             List1.Items.Clear()
@@ -459,7 +459,7 @@ Public Class Form7_Imp
                     strSQL = strSQL & "'" & SqlText(CNull(Microsoft.VisualBasic.Left(ON_text(32), 10), " ")) & "'"
                     strSQL = strSQL & ")"
                 End If
-                sqlCmd = (sqlDb(0).sqlExecute(0, strSQL))
+                sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
                 sqlCmd.ExecuteNonQuery()
                 datSet1 = Nothing
             End If
@@ -486,7 +486,7 @@ Public Class Form7_Imp
         Else
             sqlDb(0).BeginTransaction(0)
             strSQL = "DELETE FROM 地区台帳 "
-            sqlCmd = (sqlDb(0).sqlExecute(0, strSQL))
+            sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
             sqlCmd.ExecuteNonQuery()
             sqlDb(0).CommitTransaction(0)
         End If
@@ -569,7 +569,7 @@ Public Class Form7_Imp
                         strSQL = strSQL & "'" & SqlText(CNull(ON_text(2), " ")) & "'"
                         strSQL = strSQL & ")"
                     End If
-                    sqlCmd = (sqlDb(0).sqlExecute(0, strSQL))
+                    sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
                     sqlCmd.ExecuteNonQuery()
                     datSet2 = Nothing
                 End If
@@ -600,7 +600,7 @@ Public Class Form7_Imp
         Else
             sqlDb(0).BeginTransaction(0)
             strSQL = "DELETE FROM 選挙台帳 "
-            sqlCmd = (sqlDb(0).sqlExecute(0, strSQL))
+            sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
             sqlCmd.ExecuteNonQuery()
             sqlDb(0).CommitTransaction(0)
         End If
@@ -812,7 +812,7 @@ Public Class Form7_Imp
                         strSQL = strSQL & "'" & SqlText(CNull(ON_text(33), " ")) & "'"
                         strSQL = strSQL & ")"
                     End If
-                    sqlCmd = (sqlDb(0).sqlExecute(0, strSQL))
+                    sqlCmd = sqlDb(0).sqlExecute(0, strSQL)
                     sqlCmd.ExecuteNonQuery()
                     datSet1 = Nothing
                 End If

@@ -121,7 +121,7 @@ Public Class Form93_Option
             If dres = System.Windows.Forms.DialogResult.OK Then
 
                 'OKボタンがクリックされたとき、選択されたファイル名を表示する
-                filename = OpenFileDialog1.FileName()
+                filename = OpenFileDialog1.FileName
 
                 ' Dir returns an empty string when no file is at that path.
                 If Dir(filename) = "" Then

@@ -1,9 +1,7 @@
 Option Strict Off
 Option Explicit On
 #Disable Warning BC42105 ' 関数は、すべてのコード パスで値を返すわけではありません。
-#Disable Warning BC42105 ' 関数は、すべてのコード パスで値を返すわけではありません。
 Imports System.Math
-#Enable Warning BC42105 ' 関数は、すべてのコード パスで値を返すわけではありません。
 #Enable Warning BC42105 ' 関数は、すべてのコード パスで値を返すわけではありません。
 
 Public Class Form9_VL

@@ -459,7 +459,7 @@ Module Senkcom
         If IsNothing(objHenkan) = False Then
             If IsDBNull(objHenkan) = False Then
                 If Trim(objHenkan) <> "" Then
-                    Return (objHenkan)
+                    Return objHenkan
                 End If
             End If
         End If
@@ -1212,17 +1212,13 @@ Module Senkcom
     ''' </summary>
     Public Sub Read_Font_Rtn()
         Dim fntFamily As FontFamily
-        Dim families() As FontFamily
         Dim installed As New System.Drawing.Text.InstalledFontCollection
-        families = installed.Families
         j = 0
-        Dim fName As String
-        For Each fntFamily In families
+        For Each fntFamily In installed.Families
             If fntFamily.IsStyleAvailable(FontStyle.Regular) Then
-                fName = fntFamily.Name
                 j = j + 1
                 ReDim Preserve ww_FontTbl(j)
-                ww_FontTbl(j) = fName
+                ww_FontTbl(j) = fntFamily.Name
                 If j > 1000 Then
                     Exit For
                 End If
@@ -1467,7 +1463,6 @@ Module Senkcom
         Dim txtSize As SizeF
         Dim txtHeight As Long
         Dim txtWidth As Long
-        Dim dotSize As Integer
         Dim dpiRate As Single
         Dim moji As String
         Dim gPath As System.Drawing.Drawing2D.GraphicsPath
@@ -1494,7 +1489,6 @@ Module Senkcom
             dpiRate = grph.DpiY / 72
             framePen = New Pen(Color.LightSteelBlue, 1)
             moji = ""
-            dotSize = 0
             For lab_ix = 1 To Body_Max_X
                 ' Record 0 of typLine3 is never filled, so ww_ListNow has to lie in 1 to typ_Max3.
                 If typ_Max3 >= 0 Then
@@ -1607,7 +1601,6 @@ Module Senkcom
                         My.Forms.Form3_Print.Shape1.Width = BodyTbl(NOW_POPNo, lab_ix).Width
                     End If
                 End If
-                dotSize = CInt(ww_dot)
             Next
             ' The trial mark is drawn only in preview.
             If SW_Otameshi = SW_YesNo And Sw_Preview = 1 Then
