@@ -10,8 +10,8 @@ Partial Public Class Form3_Print
     Inherits System.Windows.Forms.Form
 
     Private Sub Form3_Print_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Tik_Date As DataTable                             'データテーブル宣言
-        Tik_Date = New DataTable
+        Dim Tik_Data As DataTable                             'データテーブル宣言
+        Tik_Data = New DataTable
 
         Cursor = Cursors.WaitCursor
 
@@ -148,12 +148,12 @@ Partial Public Class Form3_Print
         Shape1.Width = BodyTbl(NOW_POPNo, ww_BodyIX).Width
         'シール
         Read_Tiku_Rtn()  '地区台帳テーブル作成
-        Tik_Date.Columns.Add("Display", GetType(String))
-        Tik_Date.Columns.Add("Value", GetType(Integer))
+        Tik_Data.Columns.Add("Display", GetType(String))
+        Tik_Data.Columns.Add("Value", GetType(Integer))
 
         'テーブルにデータを作成します
-        Dim row As DataRowCollection = Tik_Date.Rows
-        row.Add("－", 0)
+        Dim rows As DataRowCollection = Tik_Data.Rows
+        rows.Add("－", 0)
         '
         Cbo_Tik.Items.Clear()
         ' The first combo item is the show-all entry, so district row i sits at combo index i + 1.
@@ -167,7 +167,7 @@ Partial Public Class Form3_Print
             End If
             ' TikTbl grows by one slot per district and keeps the earlier entries.
             ReDim Preserve TikTbl(Tik_now)
-            row.Add(CNull(datSet2.Tables("地区台帳").Rows(i).Item("地区名"), " "), CNull(datSet2.Tables("地区台帳").Rows(i).Item("地区"), 0))
+            rows.Add(CNull(datSet2.Tables("地区台帳").Rows(i).Item("地区名"), " "), CNull(datSet2.Tables("地区台帳").Rows(i).Item("地区"), 0))
             Cbo_Tik.Items.Add(CNull(datSet2.Tables("地区台帳").Rows(i).Item("地区名"), " "))
 
         Next
@@ -391,12 +391,11 @@ Partial Public Class Form3_Print
     ''' </summary>
     Private Sub Pic1_MsMove(ByVal X As Object, ByVal Y As Object, ByVal sw_Button As Object)
 
-        ' Bit flags, combined with Or for corners: ww_Line moves the left edge, ww_Move the top
-        ' edge, ww_Len the right edge, ww_Edit the bottom edge, ww_ALL the whole frame.
-        Const ww_Line As Integer = 1
-        Const ww_Len As Integer = 2
-        Const ww_Move As Integer = 4
-        Const ww_Edit As Integer = 8
+        ' Bit flags, one per edge and combined with Or for corners; ww_ALL moves the whole frame.
+        Const ww_EdgeL As Integer = 1
+        Const ww_EdgeR As Integer = 2
+        Const ww_EdgeT As Integer = 4
+        Const ww_EdgeB As Integer = 8
         Const ww_ALL As Integer = &H10
 
 
@@ -409,52 +408,52 @@ Partial Public Class Form3_Print
             ' the zones do not overlap.
             Case X >= Shape1.Left - 4 And X <= Shape1.Left + 4 _
                  And Y >= Shape1.Top - 4 And Y <= Shape1.Top + 4
-                intDirection = ww_Line Or ww_Move
+                intDirection = ww_EdgeL Or ww_EdgeT
                 intCursor = 8
 
             Case X >= Shape1.Left - 4 And X <= Shape1.Left + 4 _
                  And Y >= Shape1.Top + Shape1.Height - 4 _
                  And Y <= Shape1.Top + Shape1.Height + 4
-                intDirection = ww_Line Or ww_Edit
+                intDirection = ww_EdgeL Or ww_EdgeB
                 intCursor = 6
 
             Case X >= Shape1.Left + Shape1.Width - 4 _
                  And X <= Shape1.Left + Shape1.Width + 4 _
                  And Y >= Shape1.Top - 4 And Y <= Shape1.Top + 4
-                intDirection = ww_Len Or ww_Move
+                intDirection = ww_EdgeR Or ww_EdgeT
                 intCursor = 6
 
             Case X >= Shape1.Left + Shape1.Width - 4 _
                  And X <= Shape1.Left + Shape1.Width + 4 _
                  And Y >= Shape1.Top + Shape1.Height - 4 _
                  And Y <= Shape1.Top + Shape1.Height + 4
-                intDirection = ww_Len Or ww_Edit
+                intDirection = ww_EdgeR Or ww_EdgeB
                 intCursor = 8
 
             Case X >= Shape1.Left - 4 And X <= Shape1.Left + 4 _
                  And Y >= Shape1.Top + 4 _
                  And Y <= Shape1.Top + Shape1.Height - 4
-                intDirection = ww_Line
+                intDirection = ww_EdgeL
                 intCursor = 9
 
             Case X >= Shape1.Left + 4 _
                  And X <= Shape1.Left + Shape1.Width - 4 _
                  And Y >= Shape1.Top - 4 And Y <= Shape1.Top + 4
-                intDirection = ww_Move
+                intDirection = ww_EdgeT
                 intCursor = 7
 
             Case X >= Shape1.Left + Shape1.Width - 4 _
                  And X <= Shape1.Left + Shape1.Width + 4 _
                  And Y >= Shape1.Top + 4 _
                  And Y <= Shape1.Top + Shape1.Height - 4
-                intDirection = ww_Len
+                intDirection = ww_EdgeR
                 intCursor = 9
 
             Case X >= Shape1.Left + 4 _
                  And X <= Shape1.Left + Shape1.Width - 4 _
                  And Y >= Shape1.Top + Shape1.Height - 4 _
                  And Y <= Shape1.Top + Shape1.Height + 4
-                intDirection = ww_Edit
+                intDirection = ww_EdgeB
                 intCursor = 7
 
             Case X >= Shape1.Left + 4 _
@@ -511,22 +510,22 @@ Partial Public Class Form3_Print
                     ' Left moves and Width shrinks by the same amount so the right edge stays put.
                     ' For example, Left 100 and Width 200 with the pointer moving from 100 to 110
                     ' gives Left 110 and Width 190.
-                    If (intDirection And ww_Line) > 0 Then
+                    If (intDirection And ww_EdgeL) > 0 Then
                         Shape1.Left += (X - sngX)
                         Shape1.Width -= (X - sngX)
                     End If
 
-                    If (intDirection And ww_Move) > 0 Then
+                    If (intDirection And ww_EdgeT) > 0 Then
                         Shape1.Top += Y - sngY
                         Shape1.Height -= Y - sngY
                     End If
 
-                    If (intDirection And ww_Len) > 0 Then
+                    If (intDirection And ww_EdgeR) > 0 Then
                         Shape1.Width += (X - sngX)
                         sngX = X
                     End If
 
-                    If (intDirection And ww_Edit) > 0 Then
+                    If (intDirection And ww_EdgeB) > 0 Then
                         Shape1.Height += Y - sngY
                         sngY = Y
                     End If
