@@ -182,9 +182,9 @@ Public Class Form7_Imp
         Dim Smfn As String
         '
         Smfn = Txt_imp_file.Text
-        ' Encoding.Default is the system ANSI code page, so the file must be saved in that code
-        ' page for Japanese text to read correctly.
-        Dim sr As StreamReader = New StreamReader(Smfn, System.Text.Encoding.Default)  '新しいsr を 追加
+        ' Read as Shift_JIS, the encoding that the export writes, whatever the system code
+        ' page is.
+        Dim sr As StreamReader = New StreamReader(Smfn, Encoding.GetEncoding("shift_jis"))  '新しいsr を 追加
         '
         If Sw_Csv = 0 Then
         Else
@@ -305,7 +305,7 @@ Public Class Form7_Imp
         End If
         '
         Smfn = Txt_imp_file.Text
-        Dim sr As StreamReader = New StreamReader(Smfn, System.Text.Encoding.Default)  '新しいsr を 追加
+        Dim sr As StreamReader = New StreamReader(Smfn, Encoding.GetEncoding("shift_jis"))  '新しいsr を 追加
         '
         While (sr.Peek >= 0)
             '

@@ -73,12 +73,12 @@ Public Class ImportExportTests
     Public Sub ImportCsvUpdatesAddsEmptiesAndListsFaults()
         Dim ledger = OpenCopy("取込.mdb")
         Dim tiku = C_DataDir & "地区.csv"
-        File.WriteAllLines(tiku, {"""地区"",""地区名""", "2,""東町二丁目""", "7,南町", "123456789,遠い町"})
+        File.WriteAllLines(tiku, {"""地区"",""地区名""", "2,""東町二丁目""", "7,南町", "123456789,遠い町"}, SJis)
         Assert.Equal({"第1行目 見出し項目です", """地区"",""地区名""", "2,""東町二丁目""", "7,南町",
                       "第4行目[地区コード]""123456789""桁数の誤り", "123456789,遠い町"}, Import(0, tiku, False))
         Assert.Equal({"中央町", "東町二丁目", "西町", "南町"}, Query(ledger, "SELECT 地区名 FROM 地区台帳 ORDER BY 地区").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
         Dim kojin = C_DataDir & "個人.csv"
-        File.WriteAllLines(kojin, {"10,山田 太郎,ヤマダ タロウ,7", "11," & New String("長"c, 51), "12,鈴木 花子,スズキ ハナコ,7" & New String(","c, 21) & "TRUE"})
+        File.WriteAllLines(kojin, {"10,山田 太郎,ヤマダ タロウ,7", "11," & New String("長"c, 51), "12,鈴木 花子,スズキ ハナコ,7" & New String(","c, 21) & "TRUE"}, SJis)
         Assert.Contains("第2行目[氏名]""" & New String("長"c, 51) & """桁数の誤り", Import(1, kojin, True))
         Dim people = Query(ledger, "SELECT 番号, 氏名, 地区, マーク1 FROM 選挙台帳 ORDER BY 番号")
         Assert.Equal({"10 山田 太郎 7 False", "12 鈴木 花子 7 True"}, people.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
@@ -93,7 +93,7 @@ Public Class ImportExportTests
     Public Sub ImportButtonsWaitUntilTheLastRowIsRead()
         Dim ledger = OpenCopy("長い.mdb")
         Dim file = C_DataDir & "長い.csv"
-        IO.File.WriteAllLines(file, Enumerable.Range(100, 200).Select(Function(n) n & ",人" & n))
+        IO.File.WriteAllLines(file, Enumerable.Range(100, 200).Select(Function(n) n & ",人" & n), SJis)
         Dim f = Forms.Form7_Imp
         ' OK pressed while the rows are read
         Dim press As New Timer With {.Interval = 10}
